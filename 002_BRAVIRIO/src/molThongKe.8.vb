@@ -1,0 +1,274 @@
+Imports Autodesk.AutoCAD.Runtime
+Imports Autodesk.AutoCAD.ApplicationServices
+Imports Autodesk.AutoCAD.EditorInput
+Imports Autodesk.AutoCAD.DatabaseServices
+Imports Autodesk.AutoCAD.Geometry
+
+Partial Module molThongKe
+    Public Sub Add_TK_Type64_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L1, ByVal L2, ByVal L3, ByVal L4, ByVal DK, ByVal SL1, ByVal CK_Num)
+        Dim MODUN As Integer
+        ' 26/12/2007
+        Dim SL1CK As Decimal
+        ' 26/12/2007
+        Dim DAI As Decimal
+        Dim DT, L5, L6, L7, M, R, H
+        Dim SL1M
+        ' The per-member count times the number of members gives the total count, e.g. 5 × 4 = 20.
+        SL1M = SL1 * CK_Num
+        ' Assigning to an Integer rounds half to even, so a leg sum of 2.5 is stored as 2.
+        MODUN = L1 + L2 + L3 + L4
+        MODUN = Hieu_Chinh_Chieu_Dai(MODUN, CDec(DK))
+        ' For example, a length of 2500 with 20 bars gives 2500 × 20 / 1000 = 50.
+        SL1CK = MODUN * SL1M / 1000
+        ' d² × 0.006165376 is the mass per metre of a steel bar of diameter d mm at 7850 kg/m³.
+        ' For d = 10 and 50 m this gives 100 × 0.006165376 × 50 ≈ 30.83.
+        DAI = DK ^ 2 * 0.006165376 * SL1CK
+        Add_TK_Ex(X, Y, 64, SH, L1, L2, L3, L4, L5, L6, L7, M, R, DT, H, DK, MODUN, SL1, SL1M, SL1CK, DAI)
+    End Sub
+
+    Public Sub Add_TK_Type65_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L1, ByVal L2, ByVal L3, ByVal L4, ByVal M, ByVal DK, ByVal SL1, ByVal CK_Num)
+        Dim MODUN As Integer
+        ' 26/12/2007
+        Dim SL1CK As Decimal
+        ' 26/12/2007
+        Dim DAI As Decimal
+        Dim DT, L5, L6, L7, R, H
+        Dim SL1M
+        SL1M = SL1 * CK_Num
+        ' Type 65 also adds M to the four legs.
+        MODUN = L1 + L2 + L3 + L4 + M
+        MODUN = Hieu_Chinh_Chieu_Dai(MODUN, CDec(DK))
+        SL1CK = MODUN * SL1M / 1000
+        DAI = DK ^ 2 * 0.006165376 * SL1CK
+        ' 27/12/2007
+        Add_TK_Ex(X, Y, 65, SH, L1, L2, L3, L4, L5, L6, L7, M, R, DT, H, DK, MODUN, SL1, SL1M, SL1CK, DAI)
+    End Sub
+
+    ''' <summary>
+    ''' Arguments arrive by position, so callers fill these names differently: DAI receives the bar
+    ''' length, SLA the total count, DT the total length and TL the weight. D receives the caller's
+    ''' DT, which the type 64 and 65 callers never assign.
+    ''' </summary>
+    Public Sub Add_TK_Ex(ByVal X, ByVal Y, ByVal tkID, ByVal SH, ByVal L1, ByVal L2, ByVal L3, ByVal L4, ByVal L5, ByVal L6, ByVal L7, ByVal M, ByVal R, ByVal D, ByVal H, ByVal DK, ByVal DAI, ByVal SL1, ByVal SLA, ByVal DT, ByVal TL)
+        Dim acadDoc As Autodesk.AutoCAD.ApplicationServices.Document
+
+        acadDoc = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument
+        Dim db As Database = acadDoc.Database
+
+        ' Start a transaction
+        Using acTrans As Transaction = db.TransactionManager.StartTransaction()
+
+            Dim acBlkTbl As BlockTable
+            Dim acBlkTblRec As BlockTableRecord
+
+            ' Open the Block table for read
+            acBlkTbl = acTrans.GetObject(db.BlockTableId, OpenMode.ForRead)
+
+            ' Open the Block table record Model space for write
+            acBlkTblRec = acTrans.GetObject(acBlkTbl(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
+
+            ' Reference the schedule block in the Block Table
+            Dim acBlkID As ObjectId = acBlkTbl("TK_" & (tkID + 1).ToString.Trim)
+
+            ' Insert the block into the current space
+            Dim acPoint As New Point3d(X, Y, 0)
+            Dim acBlkRef As New BlockReference(acPoint, acBlkID)
+            acBlkTblRec.AppendEntity(acBlkRef)
+
+            ' Open the block definition for write
+            Dim acBlkRec As BlockTableRecord = acTrans.GetObject(acBlkRef.BlockTableRecord, OpenMode.ForWrite)
+
+            Dim acEnt As Entity
+            Dim acBltDefId As ObjectId
+            Dim acAttDef As AttributeDefinition
+            Dim acAttRef As AttributeReference
+
+            ' Iterate through the entities in the Block definition
+            For Each acBltDefId In acBlkRec
+                ' Open the objects in the Block definition for write
+                acEnt = acTrans.GetObject(acBltDefId, OpenMode.ForWrite)
+                ' This is an exact type-name match, so only plain AttributeDefinition entities get
+                ' a reference. Tags not listed below keep the definition's default text.
+                If acEnt.GetType.Name = "AttributeDefinition" Then
+                    ' Cast the entity to a Attribute Definition
+                    acAttDef = acEnt
+                    ' Create the Attribute Reference
+                    acAttRef = New AttributeReference()
+                    ' Set the reference constructs based off of the Attribute Definitions
+                    acAttRef.SetAttributeFromBlock(acAttDef, acBlkRef.BlockTransform)
+                    ' Fill in the attribute text by its tag
+                    If acAttRef.Tag = "SH" Then
+                        acAttRef.TextString = SH
+                    End If
+                    If acAttRef.Tag = "L1" Then
+                        acAttRef.TextString = L1
+                    End If
+                    If acAttRef.Tag = "L2" Then
+                        acAttRef.TextString = L2
+                    End If
+                    If acAttRef.Tag = "L3" Then
+                        acAttRef.TextString = L3
+                    End If
+                    If acAttRef.Tag = "L4" Then
+                        acAttRef.TextString = L4
+                    End If
+                    If acAttRef.Tag = "L5" Then
+                        acAttRef.TextString = L5
+                    End If
+                    If acAttRef.Tag = "L6" Then
+                        acAttRef.TextString = L6
+                    End If
+                    If acAttRef.Tag = "L7" Then
+                        acAttRef.TextString = L7
+                    End If
+                    If acAttRef.Tag = "M" Then
+                        acAttRef.TextString = M
+                    End If
+                    If acAttRef.Tag = "R" Then
+                        acAttRef.TextString = R
+                    End If
+                    If acAttRef.Tag = "D" Then
+                        acAttRef.TextString = D
+                    End If
+                    If acAttRef.Tag = "H" Then
+                        acAttRef.TextString = H
+                    End If
+                    If acAttRef.Tag = "DK" Then
+                        acAttRef.TextString = DK
+                    End If
+                    If acAttRef.Tag = "DAI" Then
+                        acAttRef.TextString = DAI
+                    End If
+                    If acAttRef.Tag = "SL1" Then
+                        acAttRef.TextString = SL1
+                    End If
+                    If acAttRef.Tag = "SLA" Then
+                        acAttRef.TextString = SLA
+                    End If
+                    If acAttRef.Tag = "DT" Then
+                        ' Math.Round on a Decimal rounds half to even, so 7.65 shows as 7.6 and
+                        ' 7.75 as 7.8.
+                        acAttRef.TextString = Math.Round(DT, 1)
+                    End If
+                    If acAttRef.Tag = "TL" Then
+                        acAttRef.TextString = Math.Round(TL, 1)
+                    End If
+                    acBlkRef.AttributeCollection.AppendAttribute(acAttRef)
+                    acTrans.AddNewlyCreatedDBObject(acAttRef, True)
+                End If
+            Next
+            acTrans.AddNewlyCreatedDBObject(acBlkRef, True)
+
+            ' Save the new object to the database
+            acTrans.Commit()
+
+        End Using
+    End Sub
+
+    Public Function Get_TK_TL(ByVal TK_ID As Integer)
+        Dim C As Decimal = TK_List(TK_ID).D_Fi
+        Dim M As Decimal = TK_List(TK_ID).F_L1
+        Dim N As Decimal = TK_List(TK_ID).G_L2
+        Dim O As Decimal = TK_List(TK_ID).H_L3
+        Dim P As Decimal = TK_List(TK_ID).I_L4
+        Dim Q As Decimal = TK_List(TK_ID).J_L5
+        Dim S As Decimal = TK_List(TK_ID).K_L6
+        Dim W As Decimal = TK_List(TK_ID).L_L7
+        Dim AC As Decimal = TK_List(TK_ID).M_M
+        Dim AB As Decimal = TK_List(TK_ID).N_R
+        Dim V As Decimal = TK_List(TK_ID).P_D
+        Dim X As Decimal = TK_List(TK_ID).Q_H
+        Dim AD As Decimal
+        ' Types not listed return 0. For example, type 13 with M = 300, N = 200 and AC = 100 gives
+        ' 600 + 400 + 200 = 1200.
+        Select Case TK_List(TK_ID).C_Type
+            Case 1
+                AD = N
+            Case 3
+                AD = N + 2 * AC
+            Case 5
+                AD = M + N
+            Case 8
+                AD = M + N + O
+            Case 13
+                AD = 2 * M + 2 * N + 2 * AC
+            Case 15
+                AD = CDec(3.141592653589793 * V + 2 * AC)
+            Case 16
+                AD = M + N + O
+            Case 17
+                AD = M + N
+            Case 20
+                AD = M + N + O
+            Case 21
+                AD = M + N + 2 * O + P + Q
+            Case 23
+                AD = M + N + O + P
+            Case 24
+                AD = M + N + O + P
+            Case 27
+                AD = 2 * M + 2 * N + O
+            Case 29
+                AD = 4 * M + 2 * AC
+            Case 37
+                AD = 2 * M + 2 * N + O
+            Case 38
+                AD = M + N + O
+            Case 40
+                AD = CDec(2 * M + 2 * N + 3.141592653589793 * AB)
+            Case Else
+        End Select
+        Return AD
+    End Function
+
+    Public Function GET_TK_SLCK(ByVal TK_ID As Integer)
+        Dim TT
+        Dim N As Integer
+
+        ' The search walks back from TK_ID to the nearest row with A_Symbol 1. Row 0 is never
+        ' scanned.
+        For N = TK_ID To 1 Step -1
+            ' Xac dinh Cau ket
+            If TK_List(N).A_Symbol = 1 Then
+                TT = N
+                Exit For
+            End If
+        Next
+
+        ' If no such row exists, TT stays Nothing and converts to index 0.
+        Return TK_List(TT).E_SL
+    End Function
+
+    Public Function GET_CK_SLTK(ByVal CK_ID) As Integer
+        ' 8/10/2007
+        Dim D As Integer = 0
+        Dim N
+        ' Only rows with A_Symbol 2 are counted. Other symbols are skipped, and the count stops at
+        ' the next row with A_Symbol 1 or at TK_Num.
+        For N = CK_ID + 1 To TK_Num
+            If TK_List(N).A_Symbol = 2 Then D = D + 1
+            If TK_List(N).A_Symbol = 1 Then Exit For
+        Next
+        Return D
+        ' 8/10/2007
+    End Function
+
+    Public Sub Draw_Thong_Ke(ByVal insPoint As Point3d)
+        Insert_TK_Title(insPoint)
+
+        ' Units start 35 below the title's insertion point.
+        Dim insPointNext As New Point3d(insPoint.X, insPoint.Y - 35, 0)
+
+        Dim J As Integer
+        For J = 1 To TK_Num
+            ' Only rows with A_Symbol 1 start a unit.
+            If TK_List(J).A_Symbol = 1 Then Draw_TK_Unit(J, insPointNext)
+        Next
+        ' The column lines at x offsets 0, 15 and 189 run from the first unit down to
+        ' insPointNext.Y. They span the units only as far as Draw_TK_Unit moves insPointNext.
+        Add_Line(insPoint.X, insPoint.Y - 35, insPoint.X, insPointNext.Y, "TEXT_TK")
+        Add_Line(insPoint.X + 15, insPoint.Y - 35, insPoint.X + 15, insPointNext.Y, "TEXT_TK")
+        Add_Line(insPoint.X + 189, insPoint.Y - 35, insPoint.X + 189, insPointNext.Y, "TEXT_TK")
+    End Sub
+
+End Module
