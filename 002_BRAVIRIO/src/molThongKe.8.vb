@@ -271,4 +271,46 @@ Partial Module molThongKe
         Add_Line(insPoint.X + 189, insPoint.Y - 35, insPoint.X + 189, insPointNext.Y, "TEXT_TK")
     End Sub
 
+    ''' <summary>
+    ''' Draws component CK_ID: one row block per bar, one under the other from insPointNext, the
+    ''' component's name and count in the first column, and a line across the table under the unit.
+    ''' insPointNext moves down past the unit.
+    ''' </summary>
+    Public Sub Draw_TK_Unit(ByVal CK_ID As Integer, ByRef insPointNext As Point3d)
+        Const Row_H As Decimal = 10
+        Dim X As Decimal = insPointNext.X + 15
+        Dim Y As Decimal = insPointNext.Y
+        Dim N As Integer = GET_CK_SLTK(CK_ID)
+        Dim I As Integer
+        For I = CK_ID + 1 To CK_ID + N
+            With TK_List(I)
+                Dim SH As String = .B_Name.Trim
+                Dim CK_Num = GET_TK_SLCK(I)
+                Select Case .C_Type
+                    Case 1 : Add_TK_Type1_Ex(X, Y, SH, .G_L2, .D_Fi, .E_SL, CK_Num)
+                    Case 3 : Add_TK_Type3_Ex(X, Y, SH, .G_L2, .M_M, .D_Fi, .E_SL, CK_Num)
+                    Case 5 : Add_TK_Type5_Ex(X, Y, SH, .F_L1, .G_L2, .D_Fi, .E_SL, CK_Num)
+                    Case 8 : Add_TK_Type8_Ex(X, Y, SH, .F_L1, .G_L2, .H_L3, .D_Fi, .E_SL, CK_Num)
+                    Case 13 : Add_TK_Type13_Ex(X, Y, SH, .F_L1, .G_L2, .M_M, .D_Fi, .E_SL, CK_Num)
+                    Case 15 : Add_TK_Type15_Ex(X, Y, SH, .P_D, .M_M, .D_Fi, .E_SL, CK_Num)
+                    Case 16 : Add_TK_Type16_Ex(X, Y, SH, .F_L1, .G_L2, .H_L3, .D_Fi, .E_SL, CK_Num)
+                    Case 17 : Add_TK_Type17_Ex(X, Y, SH, .F_L1, .G_L2, .D_Fi, .E_SL, CK_Num)
+                    Case 20 : Add_TK_Type20_Ex(X, Y, SH, .F_L1, .G_L2, .H_L3, .D_Fi, .E_SL, CK_Num)
+                    Case 21 : Add_TK_Type21_Ex(X, Y, SH, .F_L1, .G_L2, .H_L3, .I_L4, .J_L5, .D_Fi, .E_SL, CK_Num)
+                    Case 23 : Add_TK_Type23_Ex(X, Y, SH, .F_L1, .G_L2, .H_L3, .I_L4, .D_Fi, .E_SL, CK_Num)
+                    Case 24 : Add_TK_Type24_Ex(X, Y, SH, .F_L1, .G_L2, .H_L3, .I_L4, .D_Fi, .E_SL, CK_Num)
+                    Case 27 : Add_TK_Type27_Ex(X, Y, SH, .F_L1, .G_L2, .H_L3, .D_Fi, .E_SL, CK_Num)
+                    Case 29 : Add_TK_Type29_Ex(X, Y, SH, .F_L1, .M_M, .Q_H, .D_Fi, .E_SL, CK_Num)
+                    Case 37 : Add_TK_Type37_Ex(X, Y, SH, .F_L1, .G_L2, .H_L3, .D_Fi, .E_SL, CK_Num)
+                    Case 38 : Add_TK_Type38_Ex(X, Y, SH, .F_L1, .G_L2, .H_L3, .D_Fi, .E_SL, CK_Num)
+                    Case 40 : Add_TK_Type40_Ex(X, Y, SH, .F_L1, .G_L2, .N_R, .D_Fi, .E_SL, CK_Num)
+                End Select
+            End With
+            Y = Y - Row_H
+        Next
+        Add_CK_Name(TK_List(CK_ID).B_Name.Trim, TK_List(CK_ID).E_SL, insPointNext.X, insPointNext.Y - N * Row_H / 2)
+        Add_Line(insPointNext.X, Y, insPointNext.X + 189, Y, "TEXT_TK")
+        insPointNext = New Point3d(insPointNext.X, Y, 0)
+    End Sub
+
 End Module

@@ -12,6 +12,9 @@ Imports System.IO
 
 Partial Module molThongKe
 
+    ' Set by a cancelled prompt or a missing CDC_Form.dwg; the commands stop when it is True.
+    Public SYS_GET_OUT As Boolean
+
     Public Sub Add_Line(ByVal X1, ByVal Y1, ByVal X2, ByVal Y2, ByVal tLayer)
 
         Dim mDoc As Document = Application.DocumentManager.MdiActiveDocument
@@ -83,8 +86,8 @@ Partial Module molThongKe
         Dim fullfile As String = System.Reflection.Assembly.GetExecutingAssembly().Location
         sFol = System.IO.Directory.GetParent(fullfile).ToString()
         ' GetParent gives no trailing separator, and the file name is appended directly.
-        If Right(sFol, 1) <> "\" Then
-            sFol = sFol + "\"
+        If Right(sFol, 1) <> Path.DirectorySeparatorChar Then
+            sFol = sFol + Path.DirectorySeparatorChar
         End If
 
         sPath = sFol + "CDC_Form.dwg"
