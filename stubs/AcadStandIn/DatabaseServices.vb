@@ -34,9 +34,8 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Inherits ObjectModel.Collection(Of ObjectId)
     End Class
 
-    ''' <summary>Filled by WblockCloneObjects with each cloned record and its copy.</summary>
+    ''' <summary>Handed to WblockCloneObjects; nothing here reads which copy came of which record.</summary>
     Public Class IdMapping
-        Friend ReadOnly Clones As New Dictionary(Of ObjectId, ObjectId)
     End Class
 
     Public Class TypedValue
@@ -332,7 +331,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                     copy.AppendEntity(DirectCast(entity.CloneObject(), Entity))
                 Next
                 target.Records.Add(copy)
-                mapping.Clones(id) = New ObjectId(copy)
             Next
             For Each style In Styles.Records
                 If target.Styles.Find(style.Name) Is Nothing Then target.Styles.Records.Add(style)
