@@ -46,7 +46,7 @@ Public Class CommandTests
     End Sub
 
     <Fact>
-    Public Sub Draleto_RefusesAMissingCdcForm()
+    Public Sub ImportDraleto_RefusesAMissingCdcForm()
         Dim form = Path.Combine(Path.GetDirectoryName(GetType(myCommand).Assembly.Location), "CDC_Form.dwg")
         Save(Export, Schedule)
         File.Move(form, form & ".away")
