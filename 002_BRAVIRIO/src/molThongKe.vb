@@ -79,7 +79,7 @@ Partial Module molThongKe
         Dim originalDB As Database = curDoc.MdiActiveDocument.Database
 
         ' A database with no default contents and no document, used only to read the template.
-        Dim nestdb As New Database(False, True)
+        Using nestdb As New Database(False, True)
 
         Dim sFol, sPath As String
 
@@ -136,7 +136,7 @@ Partial Module molThongKe
         nestdb.WblockCloneObjects(sourceIds, originalDB.BlockTableId, _
                                 mapping, DuplicateRecordCloning.Ignore, False)
 
-        nestdb.Dispose()
+        End Using
 
     End Sub
 

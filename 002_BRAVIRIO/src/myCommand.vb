@@ -117,6 +117,7 @@ Public Class myCommand
                     Next
                     If Check_Value = False Then
                         Count += 1
+                        If Count > UBound(x) Then ReDim Preserve x(Count), y(Count)
                         x(Count) = Count_DK
                         y(Count) = Do_Dai
                     End If

@@ -65,6 +65,10 @@ Public Class CommandTests
         Dim drawing = Drawn(Sub() Call New myCommand().TongHopThep(), "0,0")
         Assert.Equal({"tæng hîp cèt thÐp: (KG)", "%%c8 : 2.3", "%%c10: 1.4", "%%c16: 129.2"},
                      drawing.OfType(Of DBText)().Skip(4).Select(Function(t) t.TextString))
+        Save(Export, {Component("Dam D1", 1)}.Concat(Enumerable.Range(1, 11).Select(Function(i) Bar("1", 1, 2 * i + 6, 1))).ToArray())
+        Drawn(Sub() Call New myCommand().Import_DRALETO())
+        drawing = Drawn(Sub() Call New myCommand().TongHopThep(), "0,0")
+        Assert.Equal("%%c28: 1", drawing.OfType(Of DBText)().Last().TextString)
     End Sub
 
 End Class
