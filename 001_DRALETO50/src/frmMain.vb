@@ -154,7 +154,7 @@ Public Class frmMain
         End If
         If sl < 1 Then
             MsgBox("Nhập số lượng Cấu Kiện!", MsgBoxStyle.Information, "Thông báo:")
-            Me.txtCK_Name.Focus()
+            Me.txtCK_Num.Focus()
             Exit Sub
         End If
         TK_Num = TK_Num + 1
@@ -331,9 +331,9 @@ Public Class frmMain
         If TK_List(SYS_Current_ID).A_Symbol = 1 Then
             Exit Sub
         End If
-        ' A bar that sits alone between two headers takes its component header with it. The shift
-        ' then starts one row earlier and removes two rows.
-        If TK_List(SYS_Current_ID + 1).A_Symbol = 1 And TK_List(SYS_Current_ID - 1).A_Symbol = 1 Then
+        ' A bar that sits alone under its header, before the next header or at the end of the list,
+        ' takes its component header with it. The shift then starts one row earlier and removes two rows.
+        If (SYS_Current_ID = TK_Num OrElse TK_List(SYS_Current_ID + 1).A_Symbol = 1) And TK_List(SYS_Current_ID - 1).A_Symbol = 1 Then
             Dim i As Integer
             For i = SYS_Current_ID - 1 To TK_Num - 2
                 TK_List(i) = TK_List(i + 2)
@@ -354,7 +354,7 @@ Public Class frmMain
                 SYS_Current_ID = TK_Num
             End If
         End If
-        If SYS_Current_ID >= SYS_Top_ID Or SYS_Current_ID < SYS_Top_ID + 23 Then
+        If SYS_Current_ID >= SYS_Top_ID And SYS_Current_ID < SYS_Top_ID + 23 Then
             Return_Info()
         End If
         ReDraw()
@@ -380,7 +380,7 @@ Public Class frmMain
         End If
         If sl < 1 Then
             MsgBox("Nhập số lượng Cấu Kiện!", MsgBoxStyle.Information, "Thông báo:")
-            Me.txtCK_Name.Focus()
+            Me.txtCK_Num.Focus()
             Exit Sub
         End If
 
@@ -423,7 +423,7 @@ Public Class frmMain
     End Sub
 
     Private Sub butCK_Del_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butCK_Del.Click
-        If SYS_Current_ID < SYS_Top_ID Or SYS_Current_ID > SYS_Top_ID + 23 Then
+        If SYS_Current_ID < SYS_Top_ID Or SYS_Current_ID >= SYS_Top_ID + 23 Then
             Exit Sub
         End If
         If TK_List(SYS_Current_ID).A_Symbol = 2 Then

@@ -13,6 +13,7 @@ Module molDraw
         Dim MyGraphics As Graphics
         MyGraphics = Graphics.FromImage(bm)
         MyGraphics.DrawLine(tPen, X1, Y1, X2, Y2)
+        MyGraphics.Dispose()
     End Sub
     ''' <summary>
     ''' Corners may come in either order; for example, (270, 32) and (3, 2) give the same rectangle
@@ -22,6 +23,7 @@ Module molDraw
         Dim MyGraphics As Graphics
         MyGraphics = Graphics.FromImage(bm)
         MyGraphics.DrawRectangle(tPen, Math.Min(X1, X2), Math.Min(Y1, Y2), Math.Abs(X1 - X2), Math.Abs(Y1 - Y2))
+        MyGraphics.Dispose()
     End Sub
 
     ''' <summary>
@@ -33,6 +35,7 @@ Module molDraw
         MyGraphics = Graphics.FromImage(bm)
 
         MyGraphics.DrawEllipse(tPen, X1 - R, Y1 - R, 2 * R, 2 * R)
+        MyGraphics.Dispose()
     End Sub
 
     Sub Add_Text(ByVal bm As Bitmap, ByVal tText As String, ByVal X As Decimal, ByVal Y As Decimal)
@@ -40,12 +43,14 @@ Module molDraw
         Dim Font As New Font("Arial", 11, FontStyle.Regular)
         MyGraphics = Graphics.FromImage(bm)
         MyGraphics.DrawString(tText, Font, Brushes.Black, X, Y)
+        MyGraphics.Dispose() : Font.Dispose()
     End Sub
     Sub Add_Text_B(ByVal bm As Bitmap, ByVal tText As String, ByVal X As Decimal, ByVal Y As Decimal)
         Dim MyGraphics As Graphics
         Dim Font As New Font(".VnArialH", 12, FontStyle.Bold)
         MyGraphics = Graphics.FromImage(bm)
         MyGraphics.DrawString(tText, Font, Brushes.Blue, X, Y)
+        MyGraphics.Dispose() : Font.Dispose()
     End Sub
 
     ''' <summary>
@@ -353,7 +358,9 @@ Module molDraw
         Dim tY As Decimal
         If SYS_Current_ID < SYS_Top_ID Or SYS_Current_ID >= SYS_Top_ID + 23 Then Exit Sub
         tY = ID_To_Y(SYS_Current_ID)
-        Add_Rectangule(bm, 3, tY, 270, tY + 30, New Pen(Color.Red, 3))
+        Dim Focus_Pen As New Pen(Color.Red, 3)
+        Add_Rectangule(bm, 3, tY, 270, tY + 30, Focus_Pen)
+        Focus_Pen.Dispose()
     End Sub
     ''' <summary>
     ''' A fresh bitmap the size of picTK is built on every call. Rows are numbered from 1 to TK_Num,
@@ -377,7 +384,9 @@ Module molDraw
 
         ' The focus frame is drawn last so its 3 px red outline lies over the row's own border.
         Draw_Focus(bmp)
+        Dim Old_Image As Image = frmMain.picTK.Image
         frmMain.picTK.Image = bmp
+        If Old_Image IsNot Nothing Then Old_Image.Dispose()
     End Sub
 
 

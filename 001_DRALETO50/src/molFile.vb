@@ -26,7 +26,7 @@ Module molFile
 
         TK_Num = 0
         ' TK_Num is reset and set to the number of records read back.
-        Do While Not EOF(tFileNum)
+        Do While TK_Num < LOF(tFileNum) \ Len(Temp)
             TK_Num = TK_Num + 1
             FileGet(tFileNum, TK_List(TK_Num))
         Loop

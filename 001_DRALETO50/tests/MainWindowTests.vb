@@ -14,7 +14,9 @@ Public Class MainWindowTests
         Dim main = NewProject()
         Assert.Equal("Nhập tên Cấu Kiện!", MessageOf(Sub() AddComponent(main, "", "2")))
         Assert.Equal("Nhập số lượng Cấu Kiện!", MessageOf(Sub() AddComponent(main, "Dam", "0")))
+        Dim shown = main.picTK.Image
         AddComponent(main, "Dam", "2")
+        Assert.Throws(Of ArgumentException)(Function() shown.Width)
         Assert.Equal("Cấu kiện trước chưa có Thống kê!", MessageOf(Sub() AddComponent(main, "Cot", "1")))
         Assert.Equal("#Dam", Rows())
         Assert.Equal(2, TK_List(1).E_SL)
