@@ -1,16 +1,10 @@
 Imports System.Runtime.InteropServices.Marshal
 Imports System.Math
-Imports Autodesk.AutoCAD.Interop.Common
-Imports Autodesk.AutoCAD.Interop
 Imports Autodesk.AutoCAD.Geometry
-Imports Autodesk.AutoCAD.GraphicsInterface
 Imports Autodesk.AutoCAD.ApplicationServices
 Imports Autodesk.AutoCAD.DatabaseServices
 Imports Autodesk.AutoCAD.EditorInput
 Imports Autodesk.AutoCAD.Runtime
-Imports ACAD_PLUS.com.mycompany
-Imports Autodesk.AutoCAD.Colors
-Imports BRAVIRIO.ToaDoDiem
 
 
 Partial Module molThongKe

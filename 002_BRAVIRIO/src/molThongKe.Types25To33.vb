@@ -4,14 +4,9 @@ Imports Autodesk.AutoCAD.EditorInput
 Imports Autodesk.AutoCAD.Geometry
 Imports Autodesk.AutoCAD.Runtime
 Imports System.Windows.Forms
-Imports Autodesk.AutoCAD.Interop
-Imports Autodesk.AutoCAD.Interop.Common
 Imports System.Math
-Imports BRAVIRIO.clsGeneral.clsMakeLayer
-Imports acgi = Autodesk.AutoCAD.GraphicsInterface
 Imports System.ComponentModel.TypeConverter
 Imports System.Drawing
-Imports BRAVIRIO.DRALETODrawingEngine.DRALETODrawingEngine
 
 Partial Module molThongKe
 
