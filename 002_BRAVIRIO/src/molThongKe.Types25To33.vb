@@ -13,9 +13,8 @@ Partial Module molThongKe
 #Region "Thong ke canh"
 
     Sub Add_TK_Type25_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L1, ByVal L2, ByVal L3, ByVal L4, ByVal M, ByVal DK, ByVal SL1, ByVal CK_Num)
-        Dim G As Object, L As Object, VL As Decimal, DaiCT As Integer
+        Dim VL As Decimal, DaiCT As Integer
         Dim TrLuong As Decimal
-        Dim G1, G2, G3, G4, G5
         Dim SLCK As Object
         ' The total bar count is SL1 multiplied by CK_Num.
         SLCK = SL1 * CK_Num
@@ -32,95 +31,87 @@ Partial Module molThongKe
         ' bar, and times TrLuong it gives kg. For example, DK = 12 and TrLuong = 76.56 give 0.8878
         ' × 76.56 ≈ 67.97 kg.
         VL = DK ^ 2 * 0.006165376 * TrLuong
-        ' Arguments are positional. M sits in the twelfth slot in every type that has it, and the
-        ' never-assigned G, G1..G7 and L fill the unused slots with Nothing, so the layout chosen
-        ' by the type number lines up.
-        Call Add_TK_Ex(X, Y, 25, SH, L1, L2, L3, L4, G1, G2, G3, M, G4, G, L, DK, DaiCT, SL1, SLCK, TrLuong, VL)
+        ' Arguments are positional. M sits in the twelfth slot in every type that has it, and
+        ' Nothing fills the unused slots, so the layout chosen by the type number lines up.
+        Call Add_TK_Ex(X, Y, 25, SH, L1, L2, L3, L4, Nothing, Nothing, Nothing, M, Nothing, Nothing, Nothing, DK, DaiCT, SL1, SLCK, TrLuong, VL)
     End Sub
 
     Sub Add_TK_Type26_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L1, ByVal L2, ByVal L3, ByVal M, ByVal DK, ByVal SL1, ByVal CK_Num)
-        Dim G As Object, L As Object, VL As Decimal, DaiCT As Integer
+        Dim VL As Decimal, DaiCT As Integer
         Dim TrLuong As Decimal
-        Dim G1, G2, G3, G4, G5
         Dim SLCK As Object
         SLCK = SL1 * CK_Num
         DaiCT = L1 + L2 + L3 + 2 * M
         DaiCT = Hieu_Chinh_Chieu_Dai(DaiCT, DK)
         TrLuong = DaiCT * SLCK / 1000
         VL = DK ^ 2 * 0.006165376 * TrLuong
-        Call Add_TK_Ex(X, Y, 26, SH, L1, L2, L3, G1, G2, G3, G4, M, G5, G, L, DK, DaiCT, SL1, SLCK, TrLuong, VL)
+        Call Add_TK_Ex(X, Y, 26, SH, L1, L2, L3, Nothing, Nothing, Nothing, Nothing, M, Nothing, Nothing, Nothing, DK, DaiCT, SL1, SLCK, TrLuong, VL)
     End Sub
 
     Sub Add_TK_Type27_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L1, ByVal L2, ByVal L3, ByVal DK, ByVal SL1, ByVal CK_Num)
-        Dim G As Object, L As Object, VL As Decimal, DaiCT As Integer
+        Dim VL As Decimal, DaiCT As Integer
         Dim TrLuong As Decimal
-        Dim G1, G2, G3, G4, G5, G6
         Dim SLCK As Object
         SLCK = SL1 * CK_Num
         DaiCT = 2 * L1 + 2 * L2 + L3
         DaiCT = Hieu_Chinh_Chieu_Dai(DaiCT, DK)
         TrLuong = DaiCT * SLCK / 1000
         VL = DK ^ 2 * 0.006165376 * TrLuong
-        Call Add_TK_Ex(X, Y, 27, SH, L1, L2, L3, G1, G2, G3, G4, G5, G6, G, L, DK, DaiCT, SL1, SLCK, TrLuong, VL)
+        Call Add_TK_Ex(X, Y, 27, SH, L1, L2, L3, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, DK, DaiCT, SL1, SLCK, TrLuong, VL)
     End Sub
 
     Sub Add_TK_Type28_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L1, ByVal M, ByVal DK, ByVal SL1, ByVal CK_Num)
-        Dim G As Object, L As Object, VL As Decimal, DaiCT As Integer
+        Dim VL As Decimal, DaiCT As Integer
         Dim TrLuong As Decimal
-        Dim G1, G2, G3, G4, G5, G6, G7
         Dim SLCK As Object
         SLCK = SL1 * CK_Num
         DaiCT = 2 * L1 + 2 * M
         DaiCT = Hieu_Chinh_Chieu_Dai(DaiCT, DK)
         TrLuong = DaiCT * SLCK / 1000
         VL = DK ^ 2 * 0.006165376 * TrLuong
-        Call Add_TK_Ex(X, Y, 28, SH, L1, G1, G2, G3, G4, G5, G6, M, G7, G, L, DK, DaiCT, SL1, SLCK, TrLuong, VL)
+        Call Add_TK_Ex(X, Y, 28, SH, L1, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, M, Nothing, Nothing, Nothing, DK, DaiCT, SL1, SLCK, TrLuong, VL)
     End Sub
 
     Sub Add_TK_Type29_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L1, ByVal M, ByVal H, ByVal DK, ByVal SL1, ByVal CK_Num)
-        Dim G As Object, VL As Decimal, DaiCT As Integer
+        Dim VL As Decimal, DaiCT As Integer
         Dim TrLuong As Decimal
-        Dim G1, G2, G3, G4, G5, G6, G7
         Dim SLCK As Object
         SLCK = SL1 * CK_Num
         DaiCT = 4 * L1 + 2 * M
         DaiCT = Hieu_Chinh_Chieu_Dai(DaiCT, DK)
         TrLuong = DaiCT * SLCK / 1000
         VL = DK ^ 2 * 0.006165376 * TrLuong
-        ' H goes in the slot the other types fill with L, and it does not enter the cut length.
-        Call Add_TK_Ex(X, Y, 29, SH, L1, G1, G2, G3, G4, G5, G6, M, G7, G, H, DK, DaiCT, SL1, SLCK, TrLuong, VL)
+        ' H goes in the fifteenth slot, and it does not enter the cut length.
+        Call Add_TK_Ex(X, Y, 29, SH, L1, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, M, Nothing, Nothing, H, DK, DaiCT, SL1, SLCK, TrLuong, VL)
     End Sub
 
     Sub Add_TK_Type30_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L1, ByVal L2, ByVal L3, ByVal M, ByVal DK, ByVal SL1, ByVal CK_Num)
-        Dim G As Object, L As Object, VL As Decimal, DaiCT As Integer
+        Dim VL As Decimal, DaiCT As Integer
         Dim TrLuong As Decimal
-        Dim G1, G2, G3, G4, G5
         Dim SLCK As Object
         SLCK = SL1 * CK_Num
         DaiCT = L1 + L2 + L3 + 2 * M
         DaiCT = Hieu_Chinh_Chieu_Dai(DaiCT, DK)
         TrLuong = DaiCT * SLCK / 1000
         VL = DK ^ 2 * 0.006165376 * TrLuong
-        Call Add_TK_Ex(X, Y, 30, SH, L1, L2, L3, G1, G2, G3, G4, M, G5, G, L, DK, DaiCT, SL1, SLCK, TrLuong, VL)
+        Call Add_TK_Ex(X, Y, 30, SH, L1, L2, L3, Nothing, Nothing, Nothing, Nothing, M, Nothing, Nothing, Nothing, DK, DaiCT, SL1, SLCK, TrLuong, VL)
     End Sub
 
     Sub Add_TK_Type31_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L1, ByVal L2, ByVal L3, ByVal L4, ByVal M, ByVal DK, ByVal SL1, ByVal CK_Num)
-        Dim G As Object, L As Object, VL As Decimal, DaiCT As Integer
+        Dim VL As Decimal, DaiCT As Integer
         Dim TrLuong As Decimal
-        Dim G1, G2, G3, G4, G5, G6
         Dim SLCK As Object
         SLCK = SL1 * CK_Num
         DaiCT = L1 + L2 + L3 + L4 + 2 * M
         DaiCT = Hieu_Chinh_Chieu_Dai(DaiCT, DK)
         TrLuong = DaiCT * SLCK / 1000
         VL = DK ^ 2 * 0.006165376 * TrLuong
-        Call Add_TK_Ex(X, Y, 31, SH, L1, L2, L3, L4, G1, G2, G3, M, G4, G, L, DK, DaiCT, SL1, SLCK, TrLuong, VL)
+        Call Add_TK_Ex(X, Y, 31, SH, L1, L2, L3, L4, Nothing, Nothing, Nothing, M, Nothing, Nothing, Nothing, DK, DaiCT, SL1, SLCK, TrLuong, VL)
     End Sub
 
     Sub Add_TK_Type32_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L1, ByVal L2, ByVal M, ByVal R, ByVal DK, ByVal SL1, ByVal CK_Num)
-        Dim G As Object, L As Object, VL As Decimal, DaiCT As Integer
+        Dim VL As Decimal, DaiCT As Integer
         Dim TrLuong As Decimal
-        Dim G1, G2, G3, G4, G5, G6
         Dim SLCK As Object
         SLCK = SL1 * CK_Num
         ' DaiCT is an Integer, so the fractional 3.14 * R part is rounded on assignment. For
@@ -129,20 +120,19 @@ Partial Module molThongKe
         DaiCT = Hieu_Chinh_Chieu_Dai(DaiCT, DK)
         TrLuong = DaiCT * SLCK / 1000
         VL = DK ^ 2 * 0.006165376 * TrLuong
-        Call Add_TK_Ex(X, Y, 32, SH, L1, L2, G1, G2, G3, G4, G5, M, R, G, L, DK, DaiCT, SL1, SLCK, TrLuong, VL)
+        Call Add_TK_Ex(X, Y, 32, SH, L1, L2, Nothing, Nothing, Nothing, Nothing, Nothing, M, R, Nothing, Nothing, DK, DaiCT, SL1, SLCK, TrLuong, VL)
     End Sub
 
     Sub Add_TK_Type33_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L1, ByVal L2, ByVal L3, ByVal L4, ByVal DK, ByVal SL1, ByVal CK_Num)
-        Dim G As Object, L As Object, VL As Decimal, DaiCT As Integer
+        Dim VL As Decimal, DaiCT As Integer
         Dim TrLuong As Decimal
-        Dim G1, G2, G3, G4, G5
         Dim SLCK As Object
         SLCK = SL1 * CK_Num
         DaiCT = 2 * L1 + 2 * L2 + 2 * L3 + L4
         DaiCT = Hieu_Chinh_Chieu_Dai(DaiCT, DK)
         TrLuong = DaiCT * SLCK / 1000
         VL = DK ^ 2 * 0.006165376 * TrLuong
-        Call Add_TK_Ex(X, Y, 33, SH, L1, L2, L3, L4, G1, G2, G3, G4, G5, G, L, DK, DaiCT, SL1, SLCK, TrLuong, VL)
+        Call Add_TK_Ex(X, Y, 33, SH, L1, L2, L3, L4, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, DK, DaiCT, SL1, SLCK, TrLuong, VL)
     End Sub
 #End Region
 

@@ -5,9 +5,7 @@ Partial Module molThongKe
     ''' </summary>
     Public Sub Add_TK_Type34_Ex(X As Object, Y As Object, SH As Object, L1 As Object, L2 As Object, L3 As Object, _
                                 M As Object, DK As Object, SL1 As Object, CK_Num As Object)
-        Dim KL_Tren_1M As Object
-        Dim CDNC As Integer, KL_CDNC As Decimal, KL_Nhom_II As Decimal, SL3 As Object
-        Dim KL_C_Pho, KL_Cheo, KL_Goi, Rong_Goi, Day_Goi, Dai As Object
+        Dim CDNC As Integer, KL_CDNC As Decimal, KL_Nhom_II As Decimal
         ' The total bar count is bars per member times member count. For example, SL1 4 and CK_Num
         ' 5 give 20.
         Dim SL2 As Object = SL1 * CK_Num
@@ -23,59 +21,48 @@ Partial Module molThongKe
         ' Weight grows with the square of DK. DK 10 gives 100 * 0.006165376 = 0.6165 per unit of
         ' KL_CDNC, so a KL_CDNC of 30 gives about 18.5.
         KL_Nhom_II = (DK ^ 2 * 0.006165376) * KL_CDNC
-        ' Add_TK_Ex takes positional arguments whose order changes with the type code. Locals
-        ' never assigned here are passed as Nothing to hold their slots.
-        Add_TK_Ex(X, Y, 34, SH, L1, L2, L3, KL_C_Pho, KL_Cheo, KL_Goi, Rong_Goi, M, Day_Goi, KL_Tren_1M, Dai, DK, CDNC, SL1, SL2, KL_CDNC, KL_Nhom_II)
+        ' Add_TK_Ex takes positional arguments whose order changes with the type code. Nothing
+        ' holds the slots this type leaves empty.
+        Add_TK_Ex(X, Y, 34, SH, L1, L2, L3, Nothing, Nothing, Nothing, Nothing, M, Nothing, Nothing, Nothing, DK, CDNC, SL1, SL2, KL_CDNC, KL_Nhom_II)
     End Sub
     Public Sub Add_TK_Type35_Ex(X As Object, Y As Object, SH As Object, L1 As Object, L2 As Object, M As Object, DK As Object, SL1 As Object, CK_Num As Object)
-        Dim KL_Tren_1M As Object
-        Dim CDNC As Integer, KL_CDNC As Decimal, KL_Nhom_II As Decimal, SL3 As Object
-        Dim KL_C_Pho, KL_Cheo, KL_Goi, Rong_Goi, Day_Goi, Dai, R As Object
+        Dim CDNC As Integer, KL_CDNC As Decimal, KL_Nhom_II As Decimal
         Dim SL2 As Object = SL1 * CK_Num
         CDNC = L1 + 2 * L2 + 2 * M
         CDNC = Hieu_Chinh_Chieu_Dai(CDNC, DK)
         KL_CDNC = (CDNC * SL2) / 1000
         KL_Nhom_II = (DK ^ 2 * 0.006165376) * KL_CDNC
-        ' In this type, M and R follow Day_Goi, so the order differs from type 34.
-        Add_TK_Ex(X, Y, 35, SH, L1, L2, KL_C_Pho, KL_Cheo, KL_Goi, Rong_Goi, Day_Goi, M, R, KL_Tren_1M, Dai, DK, CDNC, SL1, SL2, KL_CDNC, KL_Nhom_II)
+        Add_TK_Ex(X, Y, 35, SH, L1, L2, Nothing, Nothing, Nothing, Nothing, Nothing, M, Nothing, Nothing, Nothing, DK, CDNC, SL1, SL2, KL_CDNC, KL_Nhom_II)
     End Sub
     Public Sub Add_TK_Type36_Ex(X As Object, Y As Object, SH As Object, L1 As Object, L2 As Object, L3 As Object, L4 As Object, DK As Object, SL1 As Object, CK_Num As Object)
-        Dim KL_Tren_1M As Object
-        Dim CDNC As Integer, KL_CDNC As Decimal, KL_Nhom_II As Decimal, SL3 As Object
-        Dim KL_C_Pho, KL_Cheo, KL_Goi, Rong_Goi, Day_Goi, Dai As Object
+        Dim CDNC As Integer, KL_CDNC As Decimal, KL_Nhom_II As Decimal
         Dim SL2 As Object = SL1 * CK_Num
         CDNC = L1 + L2 + L3 + L4
         CDNC = Hieu_Chinh_Chieu_Dai(CDNC, DK)
         KL_CDNC = (CDNC * SL2) / 1000
         KL_Nhom_II = (DK ^ 2 * 0.006165376) * KL_CDNC
-        Add_TK_Ex(X, Y, 36, SH, L1, L2, L3, L4, KL_C_Pho, KL_Cheo, KL_Goi, Rong_Goi, Day_Goi, KL_Tren_1M, Dai, DK, CDNC, SL1, SL2, KL_CDNC, KL_Nhom_II)
+        Add_TK_Ex(X, Y, 36, SH, L1, L2, L3, L4, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, DK, CDNC, SL1, SL2, KL_CDNC, KL_Nhom_II)
     End Sub
     Public Sub Add_TK_Type37_Ex(X As Object, Y As Object, SH As Object, L1 As Object, L2 As Object, L3 As Object, DK As Object, SL1 As Object, CK_Num As Object)
-        Dim KL_Tren_1M As Object
-        Dim CDNC As Integer, KL_CDNC As Decimal, KL_Nhom_II As Decimal, SL3 As Object
-        Dim KL_C_Pho, KL_Cheo, KL_Goi, Rong_Goi, Day_Goi, M, Dai As Object
+        Dim CDNC As Integer, KL_CDNC As Decimal, KL_Nhom_II As Decimal
         Dim SL2 As Object = SL1 * CK_Num
         CDNC = 2 * L1 + 2 * L2 + L3
         CDNC = Hieu_Chinh_Chieu_Dai(CDNC, DK)
         KL_CDNC = (CDNC * SL2) / 1000
         KL_Nhom_II = (DK ^ 2 * 0.006165376) * KL_CDNC
-        Add_TK_Ex(X, Y, 37, SH, L1, L2, L3, KL_C_Pho, KL_Cheo, KL_Goi, Rong_Goi, Day_Goi, M, KL_Tren_1M, Dai, DK, CDNC, SL1, SL2, KL_CDNC, KL_Nhom_II)
+        Add_TK_Ex(X, Y, 37, SH, L1, L2, L3, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, DK, CDNC, SL1, SL2, KL_CDNC, KL_Nhom_II)
     End Sub
     Public Sub Add_TK_Type38_Ex(X As Object, Y As Object, SH As Object, L1 As Object, L2 As Object, L3 As Object, DK As Object, SL1 As Object, CK_Num As Object)
-        Dim KL_Tren_1M As Object
-        Dim CDNC As Integer, KL_CDNC As Decimal, KL_Nhom_II As Decimal, SL3 As Object
-        Dim KL_C_Pho, KL_Cheo, KL_Goi, Rong_Goi, Day_Goi, M, Dai As Object
+        Dim CDNC As Integer, KL_CDNC As Decimal, KL_Nhom_II As Decimal
         Dim SL2 As Object = SL1 * CK_Num
         CDNC = L1 + L2 + L3
         CDNC = Hieu_Chinh_Chieu_Dai(CDNC, DK)
         KL_CDNC = (CDNC * SL2) / 1000
         KL_Nhom_II = (DK ^ 2 * 0.006165376) * KL_CDNC
-        Add_TK_Ex(X, Y, 38, SH, L1, L2, L3, KL_C_Pho, KL_Cheo, KL_Goi, Rong_Goi, Day_Goi, M, KL_Tren_1M, Dai, DK, CDNC, SL1, SL2, KL_CDNC, KL_Nhom_II)
+        Add_TK_Ex(X, Y, 38, SH, L1, L2, L3, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, DK, CDNC, SL1, SL2, KL_CDNC, KL_Nhom_II)
     End Sub
     Public Sub Add_TK_Type39_Ex(X As Object, Y As Object, SH As Object, L1 As Object, L2 As Object, L3 As Object, DK As Object, SL1 As Object, CK_Num As Object)
-        Dim KL_Tren_1M As Object
-        Dim CDNC As Integer, KL_CDNC As Decimal, KL_Nhom_II As Decimal, SL3 As Object
-        Dim KL_C_Pho, KL_Cheo, KL_Goi, Rong_Goi, Day_Goi, M, Dai As Object
+        Dim CDNC As Integer, KL_CDNC As Decimal, KL_Nhom_II As Decimal
         Dim SL2 As Object = SL1 * CK_Num
         ' This is the same sum as type 38; only the type code passed to Add_TK_Ex tells the two
         ' apart.
@@ -83,12 +70,10 @@ Partial Module molThongKe
         CDNC = Hieu_Chinh_Chieu_Dai(CDNC, DK)
         KL_CDNC = (CDNC * SL2) / 1000
         KL_Nhom_II = (DK ^ 2 * 0.006165376) * KL_CDNC
-        Add_TK_Ex(X, Y, 39, SH, L1, L2, L3, KL_C_Pho, KL_Cheo, KL_Goi, Rong_Goi, Day_Goi, M, KL_Tren_1M, Dai, DK, CDNC, SL1, SL2, KL_CDNC, KL_Nhom_II)
+        Add_TK_Ex(X, Y, 39, SH, L1, L2, L3, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, DK, CDNC, SL1, SL2, KL_CDNC, KL_Nhom_II)
     End Sub
     Public Sub Add_TK_Type40_Ex(X As Object, Y As Object, SH As Object, L1 As Object, L2 As Object, R As Object, DK As Object, SL1 As Object, CK_Num As Object)
-        Dim KL_Tren_1M As Object
-        Dim CDNC As Integer, KL_CDNC As Decimal, KL_Nhom_II As Decimal, SL3 As Object
-        Dim KL_C_Pho, KL_Cheo, KL_Goi, Rong_Goi, Day_Goi, M, Dai As Object
+        Dim CDNC As Integer, KL_CDNC As Decimal, KL_Nhom_II As Decimal
         Dim SL2 As Object = SL1 * CK_Num
         ' 3.14 * R is the length of a half circle of radius R, so R 100 adds 314. The fractional
         ' total is rounded when stored in the Integer CDNC.
@@ -96,40 +81,34 @@ Partial Module molThongKe
         CDNC = Hieu_Chinh_Chieu_Dai(CDNC, DK)
         KL_CDNC = (CDNC * SL2) / 1000
         KL_Nhom_II = (DK ^ 2 * 0.006165376) * KL_CDNC
-        Add_TK_Ex(X, Y, 40, SH, L1, L2, KL_C_Pho, KL_Cheo, KL_Goi, Rong_Goi, Day_Goi, M, R, KL_Tren_1M, Dai, DK, CDNC, SL1, SL2, KL_CDNC, KL_Nhom_II)
+        Add_TK_Ex(X, Y, 40, SH, L1, L2, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, R, Nothing, Nothing, DK, CDNC, SL1, SL2, KL_CDNC, KL_Nhom_II)
     End Sub
     Public Sub Add_TK_Type41_Ex(X As Object, Y As Object, SH As Object, L1 As Object, L2 As Object, DK As Object, SL1 As Object, CK_Num As Object)
-        Dim KL_Tren_1M As Object
-        Dim CDNC As Integer, KL_CDNC As Decimal, KL_Nhom_II As Decimal, SL3 As Object
-        Dim KL_C_Pho, KL_Cheo, KL_Goi, Rong_Goi, Day_Goi, M, Dai, R As Object
+        Dim CDNC As Integer, KL_CDNC As Decimal, KL_Nhom_II As Decimal
         Dim SL2 As Object = SL1 * CK_Num
         CDNC = 2 * L1 + L2
         CDNC = Hieu_Chinh_Chieu_Dai(CDNC, DK)
         KL_CDNC = (CDNC * SL2) / 1000
         KL_Nhom_II = (DK ^ 2 * 0.006165376) * KL_CDNC
-        Add_TK_Ex(X, Y, 41, SH, L1, L2, KL_C_Pho, KL_Cheo, KL_Goi, Rong_Goi, Day_Goi, M, R, KL_Tren_1M, Dai, DK, CDNC, SL1, SL2, KL_CDNC, KL_Nhom_II)
+        Add_TK_Ex(X, Y, 41, SH, L1, L2, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, DK, CDNC, SL1, SL2, KL_CDNC, KL_Nhom_II)
     End Sub
     Public Sub Add_TK_Type42_Ex(X As Object, Y As Object, SH As Object, L1 As Object, L2 As Object, L3 As Object, DK As Object, SL1 As Object, CK_Num As Object)
-        Dim KL_Tren_1M As Object
-        Dim CDNC As Integer, KL_CDNC As Decimal, KL_Nhom_II As Decimal, SL3 As Object
-        Dim KL_C_Pho, KL_Cheo, KL_Goi, Rong_Goi, Day_Goi, M, Dai, R As Object
+        Dim CDNC As Integer, KL_CDNC As Decimal, KL_Nhom_II As Decimal
         Dim SL2 As Object = SL1 * CK_Num
         CDNC = 2 * L1 + 2 * L2 + L3
         CDNC = Hieu_Chinh_Chieu_Dai(CDNC, DK)
         KL_CDNC = (CDNC * SL2) / 1000
         KL_Nhom_II = (DK ^ 2 * 0.006165376) * KL_CDNC
-        Add_TK_Ex(X, Y, 42, SH, L1, L2, L3, KL_C_Pho, KL_Cheo, KL_Goi, Rong_Goi, Day_Goi, R, KL_Tren_1M, Dai, DK, CDNC, SL1, SL2, KL_CDNC, KL_Nhom_II)
+        Add_TK_Ex(X, Y, 42, SH, L1, L2, L3, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, DK, CDNC, SL1, SL2, KL_CDNC, KL_Nhom_II)
     End Sub
     Public Sub Add_TK_Type43_Ex(X As Object, Y As Object, SH As Object, L1 As Object, L2 As Object, L3 As Object, L4 As Object, M As Object, DK As Object, SL1 As Object, CK_Num As Object)
-        Dim KL_Tren_1M As Object
-        Dim CDNC As Integer, KL_CDNC As Decimal, KL_Nhom_II As Decimal, SL3 As Object
-        Dim KL_C_Pho, KL_Cheo, KL_Goi, Rong_Goi, Dai As Object
+        Dim CDNC As Integer, KL_CDNC As Decimal, KL_Nhom_II As Decimal
         Dim SL2 As Object = SL1 * CK_Num
         CDNC = L1 + L2 + L3 + L4 + M
         CDNC = Hieu_Chinh_Chieu_Dai(CDNC, DK)
         KL_CDNC = (CDNC * SL2) / 1000
         KL_Nhom_II = (DK ^ 2 * 0.006165376) * KL_CDNC
-        Add_TK_Ex(X, Y, 43, SH, L1, L2, L3, L4, KL_C_Pho, KL_Cheo, KL_Goi, M, Rong_Goi, KL_Tren_1M, Dai, DK, CDNC, SL1, SL2, KL_CDNC, KL_Nhom_II)
+        Add_TK_Ex(X, Y, 43, SH, L1, L2, L3, L4, Nothing, Nothing, Nothing, M, Nothing, Nothing, Nothing, DK, CDNC, SL1, SL2, KL_CDNC, KL_Nhom_II)
     End Sub
 
 End Module

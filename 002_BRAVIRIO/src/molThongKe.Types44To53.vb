@@ -13,9 +13,8 @@ Partial Module molThongKe
     Sub Add_TK_Type44_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L1, ByVal L2, ByVal L3, ByVal L4, ByVal L5, ByVal L6, ByVal DK, ByVal SL1, ByVal CK_Num)
         ' CD_D is Integer, so the late-bound sum of segment lengths is rounded to a whole number
         ' when assigned. A sum beyond the Integer range throws.
-        Dim SL2 As Object, CD_D As Integer
+        Dim CD_D As Integer
         Dim TLTT As Decimal
-        Dim L7, L8, L9, L10 As Object
         ' The total count is the count per member times CK_Num. A Nothing count counts as 0, which
         ' makes the length and weight 0.
         Dim TongSanPham As Object = SL1 * CK_Num
@@ -29,119 +28,108 @@ Partial Module molThongKe
         ' Weight per metre grows with the square of DK. Example: DK 10 gives 0.6165376 per metre,
         ' and 15 metres gives about 9.248.
         Dim TL As Decimal = (DK ^ 2 * 0.006165376) * TLTT
-        ' Segment slots this shape does not use, and SL2, are passed as Nothing.
-        Add_TK_Ex(X, Y, 44, SH, L1, L2, L3, L4, L5, L6, L7, L8, L9, L10, SL2, DK, CD_D, SL1, TongSanPham, TLTT, TL)
+        ' The segment slots this shape does not use, and the H slot, are passed as Nothing.
+        Add_TK_Ex(X, Y, 44, SH, L1, L2, L3, L4, L5, L6, Nothing, Nothing, Nothing, Nothing, Nothing, DK, CD_D, SL1, TongSanPham, TLTT, TL)
     End Sub
 
     Sub Add_TK_Type45_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L1, ByVal L2, ByVal L3, ByVal L4, ByVal L5, ByVal L6, ByVal L7, ByVal DK, ByVal SL1, ByVal CK_Num)
-        Dim SL2 As Object, CD_D As Integer
+        Dim CD_D As Integer
         Dim TLTT As Decimal
-        Dim L8, L9, L10 As Object
         Dim TongSanPham As Object = SL1 * CK_Num
         CD_D = L1 + L2 + L3 + 2 * L4 + 2 * L5 + L6 + L7
         CD_D = Hieu_Chinh_Chieu_Dai(CD_D, DK)
         TLTT = (CD_D * TongSanPham) / 1000
         Dim TL As Decimal = (DK ^ 2 * 0.006165376) * TLTT
-        Add_TK_Ex(X, Y, 45, SH, L1, L2, L3, L4, L5, L6, L7, L8, L9, L10, SL2, DK, CD_D, SL1, TongSanPham, TLTT, TL)
+        Add_TK_Ex(X, Y, 45, SH, L1, L2, L3, L4, L5, L6, L7, Nothing, Nothing, Nothing, Nothing, DK, CD_D, SL1, TongSanPham, TLTT, TL)
     End Sub
 
     Sub Add_TK_Type46_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L1, ByVal L2, ByVal L3, ByVal DK, ByVal SL1, ByVal CK_Num)
-        Dim SL2 As Object, CD_D As Integer
+        Dim CD_D As Integer
         Dim TLTT As Decimal
-        Dim L4, L5, L6, L7, L8, L9, L10 As Object
         Dim TongSanPham As Object = SL1 * CK_Num
         CD_D = L1 + L2 + L3
         CD_D = Hieu_Chinh_Chieu_Dai(CD_D, DK)
         TLTT = (CD_D * TongSanPham) / 1000
         Dim TL As Decimal = (DK ^ 2 * 0.006165376) * TLTT
-        Add_TK_Ex(X, Y, 46, SH, L1, L2, L3, L4, L5, L6, L7, L8, L9, L10, SL2, DK, CD_D, SL1, TongSanPham, TLTT, TL)
+        Add_TK_Ex(X, Y, 46, SH, L1, L2, L3, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, DK, CD_D, SL1, TongSanPham, TLTT, TL)
     End Sub
 
     Sub Add_TK_Type47_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L1, ByVal L2, ByVal L3, ByVal DK, ByVal SL1, ByVal CK_Num)
-        Dim SL2 As Object, CD_D As Integer
+        Dim CD_D As Integer
         Dim TLTT As Decimal
-        Dim L4, L5, L6, L7, L8, L9, L10 As Object
         Dim TongSanPham As Object = SL1 * CK_Num
         CD_D = L1 + L2 + L3
         CD_D = Hieu_Chinh_Chieu_Dai(CD_D, DK)
         TLTT = (CD_D * TongSanPham) / 1000
         Dim TL As Decimal = (DK ^ 2 * 0.006165376) * TLTT
-        Add_TK_Ex(X, Y, 47, SH, L1, L2, L3, L4, L5, L6, L7, L8, L9, L10, SL2, DK, CD_D, SL1, TongSanPham, TLTT, TL)
+        Add_TK_Ex(X, Y, 47, SH, L1, L2, L3, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, DK, CD_D, SL1, TongSanPham, TLTT, TL)
     End Sub
 
     Sub Add_TK_Type48_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L1, ByVal L2, ByVal L3, ByVal M, ByVal DK, ByVal SL1, ByVal CK_Num)
-        Dim SL2 As Object, CD_D As Integer
+        Dim CD_D As Integer
         Dim TLTT As Decimal
-        Dim L4, L5, L6, L7, L8, L9 As Object
         Dim TongSanPham As Object = SL1 * CK_Num
         CD_D = L1 + L2 + L3 + M
         CD_D = Hieu_Chinh_Chieu_Dai(CD_D, DK)
         TLTT = (CD_D * TongSanPham) / 1000
         Dim TL As Decimal = (DK ^ 2 * 0.006165376) * TLTT
-        ' M takes the slot that other shapes use for L8, so L8 and L9 shift one place to the
-        ' right.
-        Add_TK_Ex(X, Y, 48, SH, L1, L2, L3, L4, L5, L6, L7, M, L8, L9, SL2, DK, CD_D, SL1, TongSanPham, TLTT, TL)
+        Add_TK_Ex(X, Y, 48, SH, L1, L2, L3, Nothing, Nothing, Nothing, Nothing, M, Nothing, Nothing, Nothing, DK, CD_D, SL1, TongSanPham, TLTT, TL)
     End Sub
 
     Sub Add_TK_Type49_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L1, ByVal L2, ByVal L3, ByVal L4, ByVal DK, ByVal SL1, ByVal CK_Num)
-        Dim SL2 As Object, CD_D As Integer
+        Dim CD_D As Integer
         Dim TLTT As Decimal
-        Dim L5, L6, L7, L8, L9, L10 As Object
         Dim TongSanPham As Object = SL1 * CK_Num
         CD_D = L1 + L2 + L3 + L4
         CD_D = Hieu_Chinh_Chieu_Dai(CD_D, DK)
         TLTT = (CD_D * TongSanPham) / 1000
         Dim TL As Decimal = (DK ^ 2 * 0.006165376) * TLTT
-        Add_TK_Ex(X, Y, 49, SH, L1, L2, L3, L4, L5, L6, L7, L8, L9, L10, SL2, DK, CD_D, SL1, TongSanPham, TLTT, TL)
+        Add_TK_Ex(X, Y, 49, SH, L1, L2, L3, L4, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, DK, CD_D, SL1, TongSanPham, TLTT, TL)
     End Sub
 
     Sub Add_TK_Type50_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L1, ByVal L2, ByVal L3, ByVal L4, ByVal M, ByVal DK, ByVal SL1, ByVal CK_Num)
-        Dim SL2 As Object, CD_D As Integer
+        Dim CD_D As Integer
         Dim TLTT As Decimal
-        Dim L5, L6, L7, L8, L9 As Object
         Dim TongSanPham As Object = SL1 * CK_Num
         CD_D = L1 + L2 + L3 + L4 + M
         CD_D = Hieu_Chinh_Chieu_Dai(CD_D, DK)
         TLTT = (CD_D * TongSanPham) / 1000
         Dim TL As Decimal = (DK ^ 2 * 0.006165376) * TLTT
-        Add_TK_Ex(X, Y, 50, SH, L1, L2, L3, L4, L5, L6, L7, M, L8, L9, SL2, DK, CD_D, SL1, TongSanPham, TLTT, TL)
+        Add_TK_Ex(X, Y, 50, SH, L1, L2, L3, L4, Nothing, Nothing, Nothing, M, Nothing, Nothing, Nothing, DK, CD_D, SL1, TongSanPham, TLTT, TL)
     End Sub
 
     Sub Add_TK_Type51_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L1, ByVal L2, ByVal L3, ByVal L4, ByVal M, ByVal DK, ByVal SL1, ByVal CK_Num)
-        Dim SL2 As Object, CD_D As Integer
+        Dim CD_D As Integer
         Dim TLTT As Decimal
-        Dim L5, L6, L7, L8, L9 As Object
         Dim TongSanPham As Object = SL1 * CK_Num
         ' M counts twice here, while type 50 counts it once.
         CD_D = L1 + L2 + L3 + L4 + 2 * M
         CD_D = Hieu_Chinh_Chieu_Dai(CD_D, DK)
         TLTT = (CD_D * TongSanPham) / 1000
         Dim TL As Decimal = (DK ^ 2 * 0.006165376) * TLTT
-        Add_TK_Ex(X, Y, 51, SH, L1, L2, L3, L4, L5, L6, L7, M, L8, L9, SL2, DK, CD_D, SL1, TongSanPham, TLTT, TL)
+        Add_TK_Ex(X, Y, 51, SH, L1, L2, L3, L4, Nothing, Nothing, Nothing, M, Nothing, Nothing, Nothing, DK, CD_D, SL1, TongSanPham, TLTT, TL)
     End Sub
 
     Sub Add_TK_Type52_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L1, ByVal L2, ByVal L3, ByVal DK, ByVal SL1, ByVal CK_Num)
-        Dim SL2 As Object, CD_D As Integer
+        Dim CD_D As Integer
         Dim TLTT As Decimal
-        Dim L4, L5, L6, L7, L8, L9, L10 As Object
         Dim TongSanPham As Object = SL1 * CK_Num
         CD_D = L1 + L2 + L3
         CD_D = Hieu_Chinh_Chieu_Dai(CD_D, DK)
         TLTT = (CD_D * TongSanPham) / 1000
         Dim TL As Decimal = (DK ^ 2 * 0.006165376) * TLTT
-        Add_TK_Ex(X, Y, 52, SH, L1, L2, L3, L4, L5, L6, L7, L8, L9, L10, SL2, DK, CD_D, SL1, TongSanPham, TLTT, TL)
+        Add_TK_Ex(X, Y, 52, SH, L1, L2, L3, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, DK, CD_D, SL1, TongSanPham, TLTT, TL)
     End Sub
 
     Sub Add_TK_Type53_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L1, ByVal L2, ByVal L3, ByVal M, ByVal DK, ByVal SL1, ByVal CK_Num)
-        Dim SL2 As Object, CD_D As Integer
+        Dim CD_D As Integer
         Dim TLTT As Decimal
-        Dim L4, L5, L6, L7, L8, L9 As Object
         Dim TongSanPham As Object = SL1 * CK_Num
         CD_D = L1 + L2 + L3 + M
         CD_D = Hieu_Chinh_Chieu_Dai(CD_D, DK)
         TLTT = (CD_D * TongSanPham) / 1000
         Dim TL As Decimal = (DK ^ 2 * 0.006165376) * TLTT
-        Add_TK_Ex(X, Y, 53, SH, L1, L2, L3, L4, L5, L6, L7, M, L8, L9, SL2, DK, CD_D, SL1, TongSanPham, TLTT, TL)
+        Add_TK_Ex(X, Y, 53, SH, L1, L2, L3, Nothing, Nothing, Nothing, Nothing, M, Nothing, Nothing, Nothing, DK, CD_D, SL1, TongSanPham, TLTT, TL)
     End Sub
 
 #End Region

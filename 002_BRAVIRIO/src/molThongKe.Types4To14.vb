@@ -3,8 +3,8 @@ Partial Module molThongKe
 #Region "Diem nhanh 4 toa do"
     ''' <summary>
     ''' Every Add_TK_TypeN_Ex runs the same steps in the same order: bar count, cut length, adjusted
-    ''' length, total length, weight, then one Add_TK_Ex call tagged with shape number N. The Object
-    ''' locals are never assigned, so they pass Nothing for the columns this shape leaves empty.
+    ''' length, total length, weight, then one Add_TK_Ex call tagged with shape number N. Nothing
+    ''' fills the columns this shape leaves empty.
     ''' </summary>
     Public Sub Add_TK_Type4_Ex(ByVal X As Object, ByVal Y As Object, ByVal SH As Object, ByVal L2 As Object, ByVal M As Object, ByVal DK As Object, ByVal SL1 As Object, _
         ByVal CK_Num As Object)
@@ -14,16 +14,6 @@ Partial Module molThongKe
         Dim Ldm As Integer
         Dim SL As Integer
         Dim TLThepCK As Decimal
-
-        Dim NAME As Object
-        Dim TL_Gang As Object
-        Dim N_Ton_Bo_TS As Object
-        Dim TL_Gang_Loai_Bo As Object
-        Dim N_Ton_TT As Object
-        Dim UT_Tung11 As Object
-        Dim UT_Cheo As Object
-        Dim UT_Do_Truot As Object
-        Dim MD_One_Variant As Object
 
         ' Total count is SL1 times CK_Num. CInt rounds to the nearest integer with halves going to
         ' even, so 2.5 becomes 2.
@@ -43,7 +33,7 @@ Partial Module molThongKe
 
         ' Argument position decides which Add_TK_Ex column a value fills, and the positions differ
         ' by shape. Here L2 sits sixth and M twelfth, so keep each call's order when editing.
-        Add_TK_Ex(X, Y, 4, SH, NAME, L2, TL_Gang, N_Ton_Bo_TS, TL_Gang_Loai_Bo, N_Ton_TT, UT_Tung11, M, UT_Cheo, UT_Do_Truot, MD_One_Variant, DK, Ldm, SL1, SL, TLThep, TLThepCK)
+        Add_TK_Ex(X, Y, 4, SH, Nothing, L2, Nothing, Nothing, Nothing, Nothing, Nothing, M, Nothing, Nothing, Nothing, DK, Ldm, SL1, SL, TLThep, TLThepCK)
     End Sub
 
     Public Sub Add_TK_Type5_Ex(ByVal X As Object, ByVal Y As Object, ByVal SH As Object, ByVal L1 As Object, ByVal L2 As Object, ByVal DK As Object, ByVal SL1 As Object, ByVal CK_Num As Object)
@@ -54,16 +44,6 @@ Partial Module molThongKe
         Dim SL As Integer
         Dim TLThepCK As Decimal
 
-        Dim NAME As Object
-        Dim TL_Gang As Object
-        Dim N_Ton_Bo_TS As Object
-        Dim TL_Gang_Loai_Bo As Object
-        Dim N_Ton_TT As Object
-        Dim UT_Tung11 As Object
-        Dim UT_Cheo As Object
-        Dim UT_Do_Truot As Object
-        Dim MD_One_Variant As Object
-
         SL = CInt(SL1 * CK_Num)
         ' Two segments and no hooks.
         L = CInt(L1 + L2)
@@ -71,7 +51,7 @@ Partial Module molThongKe
         TLThep = (Ldm * SL / 1000)
         TLThepCK = DK ^ 2 * 0.006165376 * TLThep
 
-        Add_TK_Ex(X, Y, 5, SH, L1, L2, NAME, TL_Gang, N_Ton_Bo_TS, TL_Gang_Loai_Bo, N_Ton_TT, UT_Tung11, UT_Cheo, UT_Do_Truot, MD_One_Variant, DK, Ldm, SL1, SL, TLThep, TLThepCK)
+        Add_TK_Ex(X, Y, 5, SH, L1, L2, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, DK, Ldm, SL1, SL, TLThep, TLThepCK)
     End Sub
 
     Public Sub Add_TK_Type6_Ex(ByVal X As Object, ByVal Y As Object, ByVal SH As Object, ByVal L1 As Object, ByVal L2 As Object, ByVal M As Object, ByVal DK As Object, ByVal SL1 As Object, ByVal CK_Num As Object)
@@ -82,16 +62,6 @@ Partial Module molThongKe
         Dim SL As Integer
         Dim TLThepCK As Decimal
 
-        Dim NAME As Object
-        Dim TL_Gang As Object
-        Dim N_Ton_Bo_TS As Object
-        Dim TL_Gang_Loai_Bo As Object
-        Dim N_Ton_TT As Object
-
-        Dim UT_Cheo As Object
-        Dim UT_Do_Truot As Object
-        Dim MD_One_Variant As Object
-
         SL = CInt(SL1 * CK_Num)
         ' One hook, so M is added once.
         L = CInt(L1 + L2 + M)
@@ -99,7 +69,7 @@ Partial Module molThongKe
         TLThep = (Ldm * SL / 1000)
         TLThepCK = DK ^ 2 * 0.006165376 * TLThep
 
-        Add_TK_Ex(X, Y, 6, SH, L1, L2, NAME, TL_Gang, N_Ton_Bo_TS, TL_Gang_Loai_Bo, N_Ton_TT, M, UT_Cheo, UT_Do_Truot, MD_One_Variant, DK, Ldm, SL1, SL, TLThep, TLThepCK)
+        Add_TK_Ex(X, Y, 6, SH, L1, L2, Nothing, Nothing, Nothing, Nothing, Nothing, M, Nothing, Nothing, Nothing, DK, Ldm, SL1, SL, TLThep, TLThepCK)
     End Sub
 
     Public Sub Add_TK_Type7_Ex(ByVal X As Object, ByVal Y As Object, ByVal SH As Object, ByVal L1 As Object, ByVal L2 As Object, ByVal M As Object, ByVal DK As Object, ByVal SL1 As Object, ByVal CK_Num As Object)
@@ -110,16 +80,6 @@ Partial Module molThongKe
         Dim SL As Integer
         Dim TLThepCK As Decimal
 
-        Dim NAME As Object
-        Dim TL_Gang As Object
-        Dim N_Ton_Bo_TS As Object
-        Dim TL_Gang_Loai_Bo As Object
-        Dim N_Ton_TT As Object
-        Dim UT_Tung11 As Object
-
-        Dim UT_Do_Truot As Object
-        Dim MD_One_Variant As Object
-
         SL = CInt(SL1 * CK_Num)
         ' Hooks at both ends: L1 = 800, L2 = 400 and M = 100 give 1400.
         L = CInt(L1 + L2 + 2 * M)
@@ -127,7 +87,7 @@ Partial Module molThongKe
         TLThep = (Ldm * SL / 1000)
         TLThepCK = DK ^ 2 * 0.006165376 * TLThep
 
-        Add_TK_Ex(X, Y, 7, SH, L1, L2, NAME, TL_Gang, N_Ton_Bo_TS, TL_Gang_Loai_Bo, N_Ton_TT, M, UT_Tung11, UT_Do_Truot, MD_One_Variant, DK, Ldm, SL1, SL, TLThep, TLThepCK)
+        Add_TK_Ex(X, Y, 7, SH, L1, L2, Nothing, Nothing, Nothing, Nothing, Nothing, M, Nothing, Nothing, Nothing, DK, Ldm, SL1, SL, TLThep, TLThepCK)
     End Sub
 
     Public Sub Add_TK_Type8_Ex(ByVal X As Object, ByVal Y As Object, ByVal SH As Object, ByVal L1 As Object, ByVal L2 As Object, ByVal L3 As Object, ByVal DK As Object, ByVal SL1 As Object, ByVal CK_Num As Object)
@@ -138,16 +98,6 @@ Partial Module molThongKe
         Dim SL As Integer
         Dim TLThepCK As Decimal
 
-        Dim NAME As Object
-        Dim TL_Gang As Object
-        Dim N_Ton_Bo_TS As Object
-        Dim TL_Gang_Loai_Bo As Object
-        Dim N_Ton_TT As Object
-        Dim UT_Tung11 As Object
-
-        Dim UT_Do_Truot As Object
-        Dim MD_One_Variant As Object
-
         SL = CInt(SL1 * CK_Num)
         ' Shapes 8 and 9 share this length sum; only the shape number passed on differs.
         L = CInt(L1 + L2 + L3)
@@ -155,7 +105,7 @@ Partial Module molThongKe
         TLThep = (Ldm * SL / 1000)
         TLThepCK = DK ^ 2 * 0.006165376 * TLThep
 
-        Add_TK_Ex(X, Y, 8, SH, L1, L2, L3, NAME, TL_Gang, N_Ton_Bo_TS, TL_Gang_Loai_Bo, N_Ton_TT, UT_Tung11, UT_Do_Truot, MD_One_Variant, DK, Ldm, SL1, SL, TLThep, TLThepCK)
+        Add_TK_Ex(X, Y, 8, SH, L1, L2, L3, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, DK, Ldm, SL1, SL, TLThep, TLThepCK)
     End Sub
 
     Public Sub Add_TK_Type9_Ex(ByVal X As Object, ByVal Y As Object, ByVal SH As Object, ByVal L1 As Object, ByVal L2 As Object, ByVal L3 As Object, ByVal DK As Object, ByVal SL1 As Object, ByVal CK_Num As Object)
@@ -166,23 +116,13 @@ Partial Module molThongKe
         Dim SL As Integer
         Dim TLThepCK As Decimal
 
-        Dim NAME As Object
-        Dim TL_Gang As Object
-        Dim N_Ton_Bo_TS As Object
-        Dim TL_Gang_Loai_Bo As Object
-        Dim N_Ton_TT As Object
-        Dim UT_TUng11 As Object
-
-        Dim UT_Do_Truot As Object
-        Dim MD_One_Variant As Object
-
         SL = CInt(SL1 * CK_Num)
         L = CInt(L1 + L2 + L3)
         Ldm = CInt(Hieu_Chinh_Chieu_Dai(L, DK))
         TLThep = (Ldm * SL / 1000)
         TLThepCK = DK ^ 2 * 0.006165376 * TLThep
 
-        Add_TK_Ex(X, Y, 9, SH, L1, L2, L3, NAME, TL_Gang, N_Ton_Bo_TS, TL_Gang_Loai_Bo, N_Ton_TT, UT_TUng11, UT_Do_Truot, MD_One_Variant, DK, Ldm, SL1, SL, TLThep, TLThepCK)
+        Add_TK_Ex(X, Y, 9, SH, L1, L2, L3, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, DK, Ldm, SL1, SL, TLThep, TLThepCK)
     End Sub
 
     Public Sub Add_TK_Type10_Ex(ByVal X As Object, ByVal Y As Object, ByVal SH As Object, ByVal L1 As Object, ByVal L2 As Object, ByVal L3 As Object, ByVal M As Object, ByVal DK As Object, ByVal SL1 As Object, ByVal CK_Num As Object)
@@ -193,15 +133,6 @@ Partial Module molThongKe
         Dim SL As Integer
         Dim TLThepCK As Decimal
 
-        Dim NAME As Object
-        Dim TL_Gang As Object
-        Dim N_Ton_Bo_TS As Object
-        Dim TL_Gang_Loai_Bo As Object
-
-        Dim UT_Cheo As Object
-        Dim UT_Do_Truot As Object
-        Dim MD_One_Variant As Object
-
         SL = CInt(SL1 * CK_Num)
         ' Three segments and one hook.
         L = CInt(L1 + L2 + L3 + M)
@@ -209,7 +140,7 @@ Partial Module molThongKe
         TLThep = (Ldm * SL / 1000)
         TLThepCK = DK ^ 2 * 0.006165376 * TLThep
 
-        Add_TK_Ex(X, Y, 10, SH, L1, L2, L3, NAME, TL_Gang, N_Ton_Bo_TS, TL_Gang_Loai_Bo, M, UT_Cheo, UT_Do_Truot, MD_One_Variant, DK, Ldm, SL1, SL, TLThep, TLThepCK)
+        Add_TK_Ex(X, Y, 10, SH, L1, L2, L3, Nothing, Nothing, Nothing, Nothing, M, Nothing, Nothing, Nothing, DK, Ldm, SL1, SL, TLThep, TLThepCK)
     End Sub
 
     Public Sub Add_TK_Type11_Ex(ByVal X As Object, ByVal Y As Object, ByVal SH As Object, ByVal L1 As Object, ByVal L2 As Object, ByVal L3 As Object, ByVal M As Object, ByVal DK As Object, ByVal SL1 As Object, ByVal CK_Num As Object)
@@ -220,15 +151,6 @@ Partial Module molThongKe
         Dim SL As Integer
         Dim TLThepCK As Decimal
 
-        Dim NAME As Object
-        Dim TL_Gang As Object
-        Dim N_Ton_Bo_TS As Object
-        Dim TL_Gang_Loai_Bo As Object
-
-        Dim UT_Do_Truot As Object
-        Dim MD_One_Variant As Object
-        Dim TL_Lap_Dat As Object
-
         SL = CInt(SL1 * CK_Num)
         ' Three segments and two hooks.
         L = CInt(L1 + L2 + L3 + 2 * M)
@@ -236,7 +158,7 @@ Partial Module molThongKe
         TLThep = (Ldm * SL / 1000)
         TLThepCK = DK ^ 2 * 0.006165376 * TLThep
 
-        Add_TK_Ex(X, Y, 11, SH, L1, L2, L3, NAME, TL_Gang, N_Ton_Bo_TS, TL_Gang_Loai_Bo, M, UT_Do_Truot, MD_One_Variant, TL_Lap_Dat, DK, Ldm, SL1, SL, TLThep, TLThepCK)
+        Add_TK_Ex(X, Y, 11, SH, L1, L2, L3, Nothing, Nothing, Nothing, Nothing, M, Nothing, Nothing, Nothing, DK, Ldm, SL1, SL, TLThep, TLThepCK)
     End Sub
 
     Public Sub Add_TK_Type12_Ex(ByVal X As Object, ByVal Y As Object, ByVal SH As Object, ByVal L1 As Object, ByVal L2 As Object, ByVal M As Object, ByVal DK As Object, ByVal SL1 As Object, ByVal CK_Num As Object)
@@ -247,16 +169,6 @@ Partial Module molThongKe
         Dim SL As Integer
         Dim TLThepCK As Decimal
 
-        Dim NAME As Object
-        Dim TL_Gang As Object
-        Dim N_Ton_Bo_TS As Object
-        Dim TL_Gang_Loai_Bo As Object
-        Dim N_Ton_TT As Object
-        Dim UT_Cheo As Object
-
-        Dim UT_Do_Truot As Object
-        Dim MD_One_Variant As Object
-
         SL = CInt(SL1 * CK_Num)
         ' L2 and M both count twice: L1 = 1000, L2 = 300 and M = 100 give 1800.
         L = CInt(L1 + 2 * L2 + 2 * M)
@@ -264,7 +176,7 @@ Partial Module molThongKe
         TLThep = (Ldm * SL / 1000)
         TLThepCK = DK ^ 2 * 0.006165376 * TLThep
 
-        Add_TK_Ex(X, Y, 12, SH, L1, L2, NAME, TL_Gang, N_Ton_Bo_TS, TL_Gang_Loai_Bo, N_Ton_TT, M, UT_Cheo, UT_Do_Truot, MD_One_Variant, DK, Ldm, SL1, SL, TLThep, TLThepCK)
+        Add_TK_Ex(X, Y, 12, SH, L1, L2, Nothing, Nothing, Nothing, Nothing, Nothing, M, Nothing, Nothing, Nothing, DK, Ldm, SL1, SL, TLThep, TLThepCK)
     End Sub
 
     Public Sub Add_TK_Type13_Ex(ByVal X As Object, ByVal Y As Object, ByVal SH As Object, ByVal L1 As Object, ByVal L2 As Object, ByVal M As Object, ByVal DK As Object, ByVal SL1 As Object, ByVal CK_Num As Object)
@@ -275,15 +187,6 @@ Partial Module molThongKe
         Dim SL As Integer
         Dim TLThepCK As Decimal
 
-        Dim NAME As Object
-        Dim TL_Gang As Object
-        Dim N_Ton_Bo_TS As Object
-        Dim TL_Gang_Loai_Bo As Object
-        Dim N_Ton_TT As Object
-        Dim UT_Do_Truot As Object
-        Dim MD_One_Variant As Object
-        Dim TL_Lap_Dat As Object
-
         SL = CInt(SL1 * CK_Num)
         ' Both segments and the hook count twice: L1 = 300, L2 = 500 and M = 80 give 1760.
         L = CInt(2 * L1 + 2 * L2 + 2 * M)
@@ -291,7 +194,7 @@ Partial Module molThongKe
         TLThep = (Ldm * SL / 1000)
         TLThepCK = DK ^ 2 * 0.006165376 * TLThep
 
-        Add_TK_Ex(X, Y, 13, SH, L1, L2, NAME, TL_Gang, N_Ton_Bo_TS, TL_Gang_Loai_Bo, N_Ton_TT, M, UT_Do_Truot, MD_One_Variant, TL_Lap_Dat, DK, Ldm, SL1, SL, TLThep, TLThepCK)
+        Add_TK_Ex(X, Y, 13, SH, L1, L2, Nothing, Nothing, Nothing, Nothing, Nothing, M, Nothing, Nothing, Nothing, DK, Ldm, SL1, SL, TLThep, TLThepCK)
     End Sub
 
     Public Sub Add_TK_Type14_Ex(ByVal X As Object, ByVal Y As Object, ByVal SH As Object, ByVal L1 As Object, ByVal L2 As Object, ByVal L3 As Object, ByVal DK As Object, ByVal SL1 As Object, ByVal CK_Num As Object)
@@ -302,16 +205,6 @@ Partial Module molThongKe
         Dim SL As Integer
         Dim TLThepCK As Decimal
 
-        Dim NAME As Object
-        Dim TL_Gang As Object
-        Dim N_Ton_Bo_TS As Object
-        Dim TL_Gang_Loai_Bo As Object
-        Dim N_Ton_TT As Object
-        Dim UT_TUng11 As Object
-
-        Dim UT_Do_Truot As Object
-        Dim MD_One_Variant As Object
-
         SL = CInt(SL1 * CK_Num)
         ' L1 and L2 count twice and L3 once: 200, 400 and 1000 give 2200.
         L = CInt(2 * L1 + 2 * L2 + L3)
@@ -319,7 +212,7 @@ Partial Module molThongKe
         TLThep = (Ldm * SL / 1000)
         TLThepCK = DK ^ 2 * 0.006165376 * TLThep
 
-        Add_TK_Ex(X, Y, 14, SH, L1, L2, L3, NAME, TL_Gang, N_Ton_Bo_TS, TL_Gang_Loai_Bo, N_Ton_TT, UT_TUng11, UT_Do_Truot, MD_One_Variant, DK, Ldm, SL1, SL, TLThep, TLThepCK)
+        Add_TK_Ex(X, Y, 14, SH, L1, L2, L3, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, DK, Ldm, SL1, SL, TLThep, TLThepCK)
     End Sub
 #End Region
 

@@ -18,7 +18,6 @@ Partial Module molThongKe
     Public Sub Add_TK_Type54_Ex(ByVal X As Object, ByVal Y As Object, ByVal SH As Object, ByVal L1 As Object, ByVal L2 As Object, ByVal L3 As Object, ByVal DK As Object, ByVal SL1 As Object, ByVal CK_Num As Object)
         Dim L As Integer
         Dim TL As Decimal
-        Dim Txt1, Txt2, Txt3, Txt4, Txt5, Txt6, Txt7, Txt8 As Object
         ' SL is the total count, written to the row next to SL1. For SL1 = 4 and CK_Num = 3 it is
         ' 12.
         Dim SL As Object = SL1 * CK_Num
@@ -36,16 +35,15 @@ Partial Module molThongKe
         ' = 15.783 (rounded).
         TL1 = (DK ^ 2) * 0.006165376 * TL
 
-        ' The Txt arguments are never assigned. They only fill unused slots so that DK, L, SL1,
-        ' SL, TL and TL1 keep their positions. The row gets the raw L1 to L3 but the adjusted L.
-        Add_TK_Ex(X, Y, 54, SH, L1, L2, L3, Txt1, Txt2, Txt3, Txt4, Txt5, Txt6, Txt7, Txt8, DK, L, SL1, SL, TL, TL1)
+        ' Nothing fills the unused slots so that DK, L, SL1, SL, TL and TL1 keep their positions.
+        ' The row gets the raw L1 to L3 but the adjusted L.
+        Add_TK_Ex(X, Y, 54, SH, L1, L2, L3, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, DK, L, SL1, SL, TL, TL1)
 
     End Sub
 
     Public Sub Add_TK_Type55_Ex(ByVal X As Object, ByVal Y As Object, ByVal SH As Object, ByVal L1 As Object, ByVal L2 As Object, ByVal L3 As Object, ByVal M As Object, ByVal DK As Object, ByVal SL1 As Object, ByVal CK_Num As Object)
         Dim L As Integer
         Dim TL As Decimal
-        Dim Txt1, Txt2, Txt3, Txt4, Txt5, Txt6, Txt7 As Object
         Dim SL As Object = SL1 * CK_Num
         Dim TL1 As Decimal
 
@@ -56,15 +54,13 @@ Partial Module molThongKe
         TL = L * SL / 1000
         TL1 = (DK ^ 2) * 0.006165376 * TL
 
-        ' In types 55 to 57, M takes the slot after Txt4.
-        Add_TK_Ex(X, Y, 55, SH, L1, L2, L3, Txt1, Txt2, Txt3, Txt4, M, Txt5, Txt6, Txt7, DK, L, SL1, SL, TL, TL1)
+        Add_TK_Ex(X, Y, 55, SH, L1, L2, L3, Nothing, Nothing, Nothing, Nothing, M, Nothing, Nothing, Nothing, DK, L, SL1, SL, TL, TL1)
 
     End Sub
 
     Public Sub Add_TK_Type56_Ex(ByVal X As Object, ByVal Y As Object, ByVal SH As Object, ByVal L1 As Object, ByVal L2 As Object, ByVal L3 As Object, ByVal M As Object, ByVal DK As Object, ByVal SL1 As Object, ByVal CK_Num As Object)
         Dim L As Integer
         Dim TL As Decimal
-        Dim Txt1, Txt2, Txt3, Txt4, Txt5, Txt6, Txt7 As Object
         Dim SL As Object = SL1 * CK_Num
         Dim TL1 As Decimal
 
@@ -75,14 +71,13 @@ Partial Module molThongKe
         TL = L * SL / 1000
         TL1 = (DK ^ 2) * 0.006165376 * TL
 
-        Add_TK_Ex(X, Y, 56, SH, L1, L2, L3, Txt1, Txt2, Txt3, Txt4, M, Txt5, Txt6, Txt7, DK, L, SL1, SL, TL, TL1)
+        Add_TK_Ex(X, Y, 56, SH, L1, L2, L3, Nothing, Nothing, Nothing, Nothing, M, Nothing, Nothing, Nothing, DK, L, SL1, SL, TL, TL1)
 
     End Sub
 
     Public Sub Add_TK_Type57_Ex(ByVal X As Object, ByVal Y As Object, ByVal SH As Object, ByVal L1 As Object, ByVal L2 As Object, ByVal L3 As Object, ByVal M As Object, ByVal DK As Object, ByVal SL1 As Object, ByVal CK_Num As Object)
         Dim L As Integer
         Dim TL As Decimal
-        Dim Txt1, Txt2, Txt3, Txt4, Txt5, Txt6, Txt7 As Object
         Dim SL As Object = SL1 * CK_Num
         Dim TL1 As Decimal
 
@@ -94,14 +89,13 @@ Partial Module molThongKe
         TL = L * SL / 1000
         TL1 = (DK ^ 2) * 0.006165376 * TL
 
-        Add_TK_Ex(X, Y, 57, SH, L1, L2, L3, Txt1, Txt2, Txt3, Txt4, M, Txt5, Txt6, Txt7, DK, L, SL1, SL, TL, TL1)
+        Add_TK_Ex(X, Y, 57, SH, L1, L2, L3, Nothing, Nothing, Nothing, Nothing, M, Nothing, Nothing, Nothing, DK, L, SL1, SL, TL, TL1)
 
     End Sub
 
     Public Sub Add_TK_Type58_Ex(ByVal X As Object, ByVal Y As Object, ByVal SH As Object, ByVal L1 As Object, ByVal L2 As Object, ByVal DK As Object, ByVal SL1 As Object, ByVal CK_Num As Object)
         Dim L As Integer
         Dim TL As Decimal
-        Dim Txt1, Txt2, Txt3, Txt4, Txt5, Txt6, Txt7, Txt8, Txt9 As Object
         Dim SL As Object = SL1 * CK_Num
         Dim TL1 As Decimal
 
@@ -113,15 +107,14 @@ Partial Module molThongKe
         TL = L * SL / 1000
         TL1 = (DK ^ 2) * 0.006165376 * TL
 
-        ' Types 58 to 60 have no L3, so Txt1 fills its slot.
-        Add_TK_Ex(X, Y, 58, SH, L1, L2, Txt1, Txt2, Txt3, Txt4, Txt5, Txt6, Txt7, Txt8, Txt9, DK, L, SL1, SL, TL, TL1)
+        ' Types 58 to 60 have no L3, so Nothing fills its slot.
+        Add_TK_Ex(X, Y, 58, SH, L1, L2, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, DK, L, SL1, SL, TL, TL1)
 
     End Sub
 
     Public Sub Add_TK_Type59_Ex(ByVal X As Object, ByVal Y As Object, ByVal SH As Object, ByVal L1 As Object, ByVal L2 As Object, ByVal DK As Object, ByVal SL1 As Object, ByVal CK_Num As Object)
         Dim L As Integer
         Dim TL As Decimal
-        Dim Txt1, Txt2, Txt3, Txt4, Txt5, Txt6, Txt7, Txt8, Txt9 As Object
         Dim SL As Object = SL1 * CK_Num
         Dim TL1 As Decimal
 
@@ -133,14 +126,13 @@ Partial Module molThongKe
         TL = L * SL / 1000
         TL1 = (DK ^ 2) * 0.006165376 * TL
 
-        Add_TK_Ex(X, Y, 59, SH, L1, L2, Txt1, Txt2, Txt3, Txt4, Txt5, Txt6, Txt7, Txt8, Txt9, DK, L, SL1, SL, TL, TL1)
+        Add_TK_Ex(X, Y, 59, SH, L1, L2, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, DK, L, SL1, SL, TL, TL1)
 
     End Sub
 
     Public Sub Add_TK_Type60_Ex(ByVal X As Object, ByVal Y As Object, ByVal SH As Object, ByVal L1 As Object, ByVal L2 As Object, ByVal DK As Object, ByVal SL1 As Object, ByVal CK_Num As Object)
         Dim L As Integer
         Dim TL As Decimal
-        Dim Txt1, Txt2, Txt3, Txt4, Txt5, Txt6, Txt7, Txt8, Txt9 As Object
         Dim SL As Object = SL1 * CK_Num
         Dim TL1 As Decimal
 
@@ -152,14 +144,13 @@ Partial Module molThongKe
         TL = L * SL / 1000
         TL1 = (DK ^ 2) * 0.006165376 * TL
 
-        Add_TK_Ex(X, Y, 60, SH, L1, L2, Txt1, Txt2, Txt3, Txt4, Txt5, Txt6, Txt7, Txt8, Txt9, DK, L, SL1, SL, TL, TL1)
+        Add_TK_Ex(X, Y, 60, SH, L1, L2, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, DK, L, SL1, SL, TL, TL1)
 
     End Sub
 
     Public Sub Add_TK_Type61_Ex(ByVal X As Object, ByVal Y As Object, ByVal SH As Object, ByVal L1 As Object, ByVal L2 As Object, ByVal L3 As Object, ByVal DK As Object, ByVal SL1 As Object, ByVal CK_Num As Object)
         Dim L As Integer
         Dim TL As Decimal
-        Dim Txt1, Txt2, Txt3, Txt4, Txt5, Txt6, Txt7, Txt8 As Object
         Dim SL As Object = SL1 * CK_Num
         Dim TL1 As Decimal
 
@@ -171,14 +162,13 @@ Partial Module molThongKe
         TL = L * SL / 1000
         TL1 = (DK ^ 2) * 0.006165376 * TL
 
-        Add_TK_Ex(X, Y, 61, SH, L1, L2, L3, Txt1, Txt2, Txt3, Txt4, Txt5, Txt6, Txt7, Txt8, DK, L, SL1, SL, TL, TL1)
+        Add_TK_Ex(X, Y, 61, SH, L1, L2, L3, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, DK, L, SL1, SL, TL, TL1)
 
     End Sub
 
     Public Sub Add_TK_Type62_Ex(ByVal X As Object, ByVal Y As Object, ByVal SH As Object, ByVal L1 As Object, ByVal L2 As Object, ByVal L3 As Object, ByVal DK As Object, ByVal SL1 As Object, ByVal CK_Num As Object)
         Dim L As Integer
         Dim TL As Decimal
-        Dim Txt1, Txt2, Txt3, Txt4, Txt5, Txt6, Txt7, Txt8 As Object
         Dim SL As Object = SL1 * CK_Num
         Dim TL1 As Decimal
 
@@ -190,14 +180,13 @@ Partial Module molThongKe
         TL = L * SL / 1000
         TL1 = (DK ^ 2) * 0.006165376 * TL
 
-        Add_TK_Ex(X, Y, 62, SH, L1, L2, L3, Txt1, Txt2, Txt3, Txt4, Txt5, Txt6, Txt7, Txt8, DK, L, SL1, SL, TL, TL1)
+        Add_TK_Ex(X, Y, 62, SH, L1, L2, L3, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, DK, L, SL1, SL, TL, TL1)
 
     End Sub
 
     Public Sub Add_TK_Type63_Ex(ByVal X As Object, ByVal Y As Object, ByVal SH As Object, ByVal L1 As Object, ByVal L2 As Object, ByVal L3 As Object, ByVal DK As Object, ByVal SL1 As Object, ByVal CK_Num As Object)
         Dim L As Integer
         Dim TL As Decimal
-        Dim Txt1, Txt2, Txt3, Txt4, Txt5, Txt6, Txt7, Txt8 As Object
         Dim SL As Object = SL1 * CK_Num
         Dim TL1 As Decimal
 
@@ -209,7 +198,7 @@ Partial Module molThongKe
         TL = L * SL / 1000
         TL1 = (DK ^ 2) * 0.006165376 * TL
 
-        Add_TK_Ex(X, Y, 63, SH, L1, L2, L3, Txt1, Txt2, Txt3, Txt4, Txt5, Txt6, Txt7, Txt8, DK, L, SL1, SL, TL, TL1)
+        Add_TK_Ex(X, Y, 63, SH, L1, L2, L3, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, DK, L, SL1, SL, TL, TL1)
 
     End Sub
 

@@ -11,7 +11,6 @@ Partial Module molThongKe
         Dim SL1CK As Decimal
         ' 26/12/2007
         Dim DAI As Decimal
-        Dim DT, L5, L6, L7, M, R, H
         Dim SL1M
         ' The per-member count times the number of members gives the total count, e.g. 5 × 4 = 20.
         SL1M = SL1 * CK_Num
@@ -23,7 +22,7 @@ Partial Module molThongKe
         ' d² × 0.006165376 is the mass per metre of a steel bar of diameter d mm at 7850 kg/m³.
         ' For d = 10 and 50 m this gives 100 × 0.006165376 × 50 ≈ 30.83.
         DAI = DK ^ 2 * 0.006165376 * SL1CK
-        Add_TK_Ex(X, Y, 64, SH, L1, L2, L3, L4, L5, L6, L7, M, R, DT, H, DK, MODUN, SL1, SL1M, SL1CK, DAI)
+        Add_TK_Ex(X, Y, 64, SH, L1, L2, L3, L4, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, DK, MODUN, SL1, SL1M, SL1CK, DAI)
     End Sub
 
     Public Sub Add_TK_Type65_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L1, ByVal L2, ByVal L3, ByVal L4, ByVal M, ByVal DK, ByVal SL1, ByVal CK_Num)
@@ -32,7 +31,6 @@ Partial Module molThongKe
         Dim SL1CK As Decimal
         ' 26/12/2007
         Dim DAI As Decimal
-        Dim DT, L5, L6, L7, R, H
         Dim SL1M
         SL1M = SL1 * CK_Num
         ' Type 65 also adds M to the four legs.
@@ -41,13 +39,12 @@ Partial Module molThongKe
         SL1CK = MODUN * SL1M / 1000
         DAI = DK ^ 2 * 0.006165376 * SL1CK
         ' 27/12/2007
-        Add_TK_Ex(X, Y, 65, SH, L1, L2, L3, L4, L5, L6, L7, M, R, DT, H, DK, MODUN, SL1, SL1M, SL1CK, DAI)
+        Add_TK_Ex(X, Y, 65, SH, L1, L2, L3, L4, Nothing, Nothing, Nothing, M, Nothing, Nothing, Nothing, DK, MODUN, SL1, SL1M, SL1CK, DAI)
     End Sub
 
     ''' <summary>
     ''' Arguments arrive by position, so callers fill these names differently: DAI receives the bar
-    ''' length, SLA the total count, DT the total length and TL the weight. D receives the caller's
-    ''' DT, which the type 64 and 65 callers never assign.
+    ''' length, SLA the total count, DT the total length and TL the weight.
     ''' </summary>
     Public Sub Add_TK_Ex(ByVal X, ByVal Y, ByVal tkID, ByVal SH, ByVal L1, ByVal L2, ByVal L3, ByVal L4, ByVal L5, ByVal L6, ByVal L7, ByVal M, ByVal R, ByVal D, ByVal H, ByVal DK, ByVal DAI, ByVal SL1, ByVal SLA, ByVal DT, ByVal TL)
         Dim acadDoc As Autodesk.AutoCAD.ApplicationServices.Document

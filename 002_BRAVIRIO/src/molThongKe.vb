@@ -309,10 +309,8 @@ Partial Module molThongKe
     End Sub
 
     Public Sub Add_TK_Type1_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L2, ByVal DK, ByVal SL1, ByVal CK_Num)
-        Dim L10
         Dim SLs, M As Integer
         Dim L_All, Mass_All As Decimal
-        Dim L11, L1, L3, L4, L5, L6, L7, L8, L9
 
         SLs = SL1 * CK_Num
         M = L2
@@ -325,16 +323,13 @@ Partial Module molThongKe
         ' Uses the same factor as Fi_To_Mass, so keep the two in step.
         Mass_All = DK ^ 2 * 0.006165376 * L_All
 
-        ' L1 and L3 to L11 are never assigned, so Add_TK_Ex receives empty values for them.
-        Add_TK_Ex(X, Y, 1, SH, L1, L2, L3, L4, L5, L6, L7, L8, L9, L10, L11, DK, _
+        Add_TK_Ex(X, Y, 1, SH, Nothing, L2, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, DK, _
                   M, SL1, SLs, L_All, Mass_All)
     End Sub
 
     Public Sub Add_TK_Type2_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L2, ByVal M, ByVal DK, ByVal SL1, ByVal CK_Num)
-        Dim L10
         Dim SLs, L_Total As Integer
         Dim L_All, Mass_All As Decimal
-        Dim L11, L1, L3, L4, L5, L6, L7, L9
 
         SLs = SL1 * CK_Num
         ' Total bar length is the straight part plus M at each end. For L2 1000 and M 100 this
@@ -344,16 +339,13 @@ Partial Module molThongKe
         L_All = L_Total * SLs / 1000
         Mass_All = DK ^ 2 * 0.006165376 * L_All
 
-        ' M goes into the L8 slot for this shape.
-        Add_TK_Ex(X, Y, 2, SH, L1, L2, L3, L4, L5, L6, L7, M, L9, L10, L11, DK, _
+        Add_TK_Ex(X, Y, 2, SH, Nothing, L2, Nothing, Nothing, Nothing, Nothing, Nothing, M, Nothing, Nothing, Nothing, DK, _
                   L_Total, SL1, SLs, L_All, Mass_All)
     End Sub
 
     Public Sub Add_TK_Type3_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L2, ByVal M, ByVal DK, ByVal SL1, ByVal CK_Num)
-        Dim L10
         Dim SLs, L_Total As Integer
         Dim L_All, Mass_All As Decimal
-        Dim L11, L1, L3, L4, L5, L6, L7, L9
 
         SLs = SL1 * CK_Num
         L_Total = L2 + (2 * M)
@@ -362,7 +354,7 @@ Partial Module molThongKe
         Mass_All = DK ^ 2 * 0.006165376 * L_All
 
         ' Computes the same values as Add_TK_Type2_Ex. Only the shape number 3 differs.
-        Add_TK_Ex(X, Y, 3, SH, L1, L2, L3, L4, L5, L6, L7, M, L9, L10, L11, DK, _
+        Add_TK_Ex(X, Y, 3, SH, Nothing, L2, Nothing, Nothing, Nothing, Nothing, Nothing, M, Nothing, Nothing, Nothing, DK, _
                   L_Total, SL1, SLs, L_All, Mass_All)
     End Sub
 
