@@ -1,7 +1,7 @@
 Imports System.IO
 Public Class frmMain
     Sub Reset_Vscroll()
-        If TK_Num <= 23 Then
+        If TK_Num <= SYS_Row_Max Then
             VScrollBar1.Maximum = 1
             VScrollBar1.Value = 1
         Else
@@ -10,7 +10,7 @@ Public Class frmMain
             ' Maximum - LargeChange + 1. With LargeChange 2 that is TK_Num - 22, the top row that
             ' puts the last row at the bottom. Example: TK_Num 30 gives Maximum 9, reachable value
             ' 8.
-            VScrollBar1.Maximum = TK_Num - 23 + 2
+            VScrollBar1.Maximum = TK_Num - SYS_Row_Max + 2
             VScrollBar1.Value = VScrollBar1.Maximum
         End If
     End Sub
@@ -126,8 +126,8 @@ Public Class frmMain
         SYS_Current_ID = TK_Num
         ' Keeps the new last row in view. Example: TK_Num 24 with SYS_Top_ID 1 gives 23, so the
         ' top moves to 2 and rows 2 to 24 are shown.
-        If TK_Num - SYS_Top_ID >= 23 Then
-            SYS_Top_ID = TK_Num - 23 + 1
+        If TK_Num - SYS_Top_ID >= SYS_Row_Max Then
+            SYS_Top_ID = TK_Num - SYS_Row_Max + 1
         End If
         ReDraw()
         ' The mark is advanced so the next bar gets the next number. Val turns a non-numeric mark
@@ -139,7 +139,7 @@ Public Class frmMain
     Private Sub butCK_Add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butCK_Add.Click
         ' A new component is refused while the last row is still a header, so no component is left
         ' without bars.
-        If TK_List(TK_Num).A_Symbol = 1 Then
+        If TK_List(TK_Num).A_Symbol = SYS_ID_TK_SYMBOL_CK Then
             MsgBox("Cấu kiện trước chưa có Thống kê!", MsgBoxStyle.Information, "Thông báo:")
             Exit Sub
         End If
@@ -158,13 +158,13 @@ Public Class frmMain
             Exit Sub
         End If
         TK_Num = TK_Num + 1
-        TK_List(TK_Num).A_Symbol = 1
+        TK_List(TK_Num).A_Symbol = SYS_ID_TK_SYMBOL_CK
         TK_List(TK_Num).B_Name = tenCK
         TK_List(TK_Num).E_SL = sl
         SYS_Current_ID = TK_Num
         
-        If TK_Num - SYS_Top_ID >= 23 Then
-            SYS_Top_ID = TK_Num - 23 + 1
+        If TK_Num - SYS_Top_ID >= SYS_Row_Max Then
+            SYS_Top_ID = TK_Num - SYS_Row_Max + 1
 
         End If
         ReDraw()
@@ -211,7 +211,7 @@ Public Class frmMain
             y_tung_cuc = ID_To_Y(i)
             ' Each row is taken as 30 pixels tall from ID_To_Y. The bounds are strict, so a click
             ' on a boundary pixel selects nothing.
-            y_tung_cuc_sau = y_tung_cuc + 30
+            y_tung_cuc_sau = y_tung_cuc + SYS_Row_H
             If y_tung_cuc < e.Y And y_tung_cuc_sau > e.Y Then
                 SYS_Current_ID = i
                 Return_Info()
@@ -224,11 +224,11 @@ Public Class frmMain
     Private Sub butMod_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butMod.Click
 
         ' Only a selected row inside the visible 23-row window can be changed.
-        If SYS_Current_ID < SYS_Top_ID Or SYS_Current_ID >= SYS_Top_ID + 23 Then
+        If SYS_Current_ID < SYS_Top_ID Or SYS_Current_ID >= SYS_Top_ID + SYS_Row_Max Then
             Exit Sub
         End If
         ' Header rows (A_Symbol 1) are edited through the component buttons instead.
-        If TK_List(SYS_Current_ID).A_Symbol = 1 Then
+        If TK_List(SYS_Current_ID).A_Symbol = SYS_ID_TK_SYMBOL_CK Then
             Exit Sub
         End If
         Dim SH As String
@@ -325,15 +325,15 @@ Public Class frmMain
         ReDraw()
     End Sub
     Private Sub butDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butDel.Click
-        If SYS_Current_ID < SYS_Top_ID Or SYS_Current_ID >= SYS_Top_ID + 23 Then
+        If SYS_Current_ID < SYS_Top_ID Or SYS_Current_ID >= SYS_Top_ID + SYS_Row_Max Then
             Exit Sub
         End If
-        If TK_List(SYS_Current_ID).A_Symbol = 1 Then
+        If TK_List(SYS_Current_ID).A_Symbol = SYS_ID_TK_SYMBOL_CK Then
             Exit Sub
         End If
         ' A bar that sits alone under its header, before the next header or at the end of the list,
         ' takes its component header with it. The shift then starts one row earlier and removes two rows.
-        If (SYS_Current_ID = TK_Num OrElse TK_List(SYS_Current_ID + 1).A_Symbol = 1) And TK_List(SYS_Current_ID - 1).A_Symbol = 1 Then
+        If (SYS_Current_ID = TK_Num OrElse TK_List(SYS_Current_ID + 1).A_Symbol = SYS_ID_TK_SYMBOL_CK) And TK_List(SYS_Current_ID - 1).A_Symbol = SYS_ID_TK_SYMBOL_CK Then
             Dim i As Integer
             For i = SYS_Current_ID - 1 To TK_Num - 2
                 TK_List(i) = TK_List(i + 2)
@@ -354,7 +354,7 @@ Public Class frmMain
                 SYS_Current_ID = TK_Num
             End If
         End If
-        If SYS_Current_ID >= SYS_Top_ID And SYS_Current_ID < SYS_Top_ID + 23 Then
+        If SYS_Current_ID >= SYS_Top_ID And SYS_Current_ID < SYS_Top_ID + SYS_Row_Max Then
             Return_Info()
         End If
         ReDraw()
@@ -362,11 +362,11 @@ Public Class frmMain
 
     End Sub
     Private Sub butCK_Mod_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butCK_Mod.Click
-        If SYS_Current_ID < SYS_Top_ID Or SYS_Current_ID >= SYS_Top_ID + 23 Then
+        If SYS_Current_ID < SYS_Top_ID Or SYS_Current_ID >= SYS_Top_ID + SYS_Row_Max Then
             Exit Sub
         End If
         ' Bar rows (A_Symbol 2) are edited through the bar buttons instead.
-        If TK_List(SYS_Current_ID).A_Symbol = 2 Then
+        If TK_List(SYS_Current_ID).A_Symbol = SYS_ID_TK_SYMBOL_TK Then
             Exit Sub
         End If
         Dim tenCK As String
@@ -404,8 +404,8 @@ Public Class frmMain
         Open_File()
         ' After loading, the last row is selected and the view is scrolled to the end.
         SYS_Current_ID = TK_Num
-        If TK_Num > 23 Then
-            SYS_Top_ID = TK_Num - 23 + 1
+        If TK_Num > SYS_Row_Max Then
+            SYS_Top_ID = TK_Num - SYS_Row_Max + 1
         Else
             SYS_Top_ID = 1
         End If
@@ -423,10 +423,10 @@ Public Class frmMain
     End Sub
 
     Private Sub butCK_Del_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butCK_Del.Click
-        If SYS_Current_ID < SYS_Top_ID Or SYS_Current_ID >= SYS_Top_ID + 23 Then
+        If SYS_Current_ID < SYS_Top_ID Or SYS_Current_ID >= SYS_Top_ID + SYS_Row_Max Then
             Exit Sub
         End If
-        If TK_List(SYS_Current_ID).A_Symbol = 2 Then
+        If TK_List(SYS_Current_ID).A_Symbol = SYS_ID_TK_SYMBOL_TK Then
             Exit Sub
         End If
         Dim i, CKr As Integer
@@ -437,7 +437,7 @@ Public Class frmMain
         ' CKr becomes the last row owned by this component: the row before the next header, or
         ' TK_Num when no header follows.
         For i = SYS_Current_ID + 1 To TK_Num
-            If TK_List(i).A_Symbol = 1 Then
+            If TK_List(i).A_Symbol = SYS_ID_TK_SYMBOL_CK Then
                 CKr = i - 1
                 Exit For
             End If
@@ -461,7 +461,7 @@ Public Class frmMain
             SYS_Current_ID = SYS_Top_ID
         End If
         ' When everything fits in one screen, the view returns to the first row.
-        If TK_Num < 23 Then
+        If TK_Num < SYS_Row_Max Then
             SYS_Top_ID = 1
         End If
         Reset_Vscroll()
@@ -491,7 +491,7 @@ Public Class frmMain
         Dim i As Integer
         ' When the selection is out of view, entering insert mode is refused and the box is
         ' unticked. Leaving insert mode still restores the hidden rows.
-        If SYS_Current_ID < SYS_Top_ID Or SYS_Current_ID > SYS_Top_ID + 23 Then
+        If SYS_Current_ID < SYS_Top_ID Or SYS_Current_ID > SYS_Top_ID + SYS_Row_Max Then
             If SYS_Power_Insert = False Then
                 chkPower_Insert.Checked = False
                 Exit Sub
@@ -505,8 +505,8 @@ Public Class frmMain
                 Next
                 TK_Hidden_Num = 0
                 SYS_Power_Insert = False
-                If TK_Num > 23 Then
-                    SYS_Top_ID = TK_Num - 23 + 1
+                If TK_Num > SYS_Row_Max Then
+                    SYS_Top_ID = TK_Num - SYS_Row_Max + 1
                 End If
                 SYS_Current_ID = TK_Num
                 Reset_Vscroll()
@@ -538,8 +538,8 @@ Public Class frmMain
             Next
             TK_Hidden_Num = 0
             SYS_Power_Insert = False
-            If TK_Num > 23 Then
-                SYS_Top_ID = TK_Num - 23 + 1
+            If TK_Num > SYS_Row_Max Then
+                SYS_Top_ID = TK_Num - SYS_Row_Max + 1
             End If
             SYS_Current_ID = TK_Num
             Reset_Vscroll()

@@ -6,7 +6,7 @@ Module molDraw
     ''' get negative Y and fall off the bitmap.
     ''' </summary>
     Function ID_To_Y(ByVal ID As Integer)
-        ID_To_Y = CDec((ID - SYS_Top_ID) * 30 + 2)
+        ID_To_Y = CDec((ID - SYS_Top_ID) * SYS_Row_H + 2)
     End Function
 
     Sub Add_Line(ByVal bm As Bitmap, ByVal X1 As Decimal, ByVal Y1 As Decimal, ByVal X2 As Decimal, ByVal Y2 As Decimal, ByVal tPen As Pen)
@@ -60,8 +60,8 @@ Module molDraw
     Sub Draw_CK_Ex(ByVal bm As Bitmap, ByVal CK_ID As Integer)
         Dim tY As Decimal
         tY = ID_To_Y(CK_ID)
-        Add_Rectangule(bm, 3, tY, 270, tY + 30, Pens.RosyBrown)
-        Add_Line(bm, 220, tY, 220, tY + 30, Pens.RosyBrown)
+        Add_Rectangule(bm, 3, tY, 270, tY + SYS_Row_H, Pens.RosyBrown)
+        Add_Line(bm, 220, tY, 220, tY + SYS_Row_H, Pens.RosyBrown)
         Add_Text_B(bm, TK_List(CK_ID).B_Name.Trim, 5, tY + 5)
         Add_Text_B(bm, TK_List(CK_ID).E_SL.ToString.Trim, 225, tY + 5)
     End Sub
@@ -89,11 +89,11 @@ Module molDraw
         Dim TK_Rong As Decimal
         Dim TK_L As Decimal
         tY = ID_To_Y(TK_ID)
-        Add_Rectangule(bm, 3, tY, 270, tY + 30, Pens.RosyBrown)
-        Add_Line(bm, 40, tY, 40, tY + 30, Pens.RosyBrown)
-        Add_Line(bm, 110, tY, 110, tY + 30, Pens.RosyBrown)
-        Add_Line(bm, 150, tY, 150, tY + 30, Pens.RosyBrown)
-        Add_Line(bm, 220, tY, 220, tY + 30, Pens.RosyBrown)
+        Add_Rectangule(bm, 3, tY, 270, tY + SYS_Row_H, Pens.RosyBrown)
+        Add_Line(bm, 40, tY, 40, tY + SYS_Row_H, Pens.RosyBrown)
+        Add_Line(bm, 110, tY, 110, tY + SYS_Row_H, Pens.RosyBrown)
+        Add_Line(bm, 150, tY, 150, tY + SYS_Row_H, Pens.RosyBrown)
+        Add_Line(bm, 220, tY, 220, tY + SYS_Row_H, Pens.RosyBrown)
         Add_Text(bm, TK_List(TK_ID).B_Name, 6, tY + 8)
         Add_Text(bm, TK_List(TK_ID).D_Fi, 115, tY + 8)
         Add_Text(bm, TK_List(TK_ID).E_SL, 225, tY + 8)
@@ -356,10 +356,10 @@ Module molDraw
     ''' </summary>
     Sub Draw_Focus(ByVal bm As Bitmap)
         Dim tY As Decimal
-        If SYS_Current_ID < SYS_Top_ID Or SYS_Current_ID >= SYS_Top_ID + 23 Then Exit Sub
+        If SYS_Current_ID < SYS_Top_ID Or SYS_Current_ID >= SYS_Top_ID + SYS_Row_Max Then Exit Sub
         tY = ID_To_Y(SYS_Current_ID)
         Dim Focus_Pen As New Pen(Color.Red, 3)
-        Add_Rectangule(bm, 3, tY, 270, tY + 30, Focus_Pen)
+        Add_Rectangule(bm, 3, tY, 270, tY + SYS_Row_H, Focus_Pen)
         Focus_Pen.Dispose()
     End Sub
     ''' <summary>
@@ -375,7 +375,7 @@ Module molDraw
         bmp = New Bitmap(bmp_Width, bmp_Height)
 
         For i As Integer = 1 To TK_Num
-            If (TK_List(i).A_Symbol = 1) Then
+            If (TK_List(i).A_Symbol = SYS_ID_TK_SYMBOL_CK) Then
                 Draw_CK_Ex(bmp, i)
             Else
                 Draw_TK_Ex(bmp, i)

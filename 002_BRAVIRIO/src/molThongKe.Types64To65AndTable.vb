@@ -226,7 +226,7 @@ Partial Module molThongKe
         ' scanned.
         For N = TK_ID To 1 Step -1
             ' Xac dinh Cau ket
-            If TK_List(N).A_Symbol = 1 Then
+            If TK_List(N).A_Symbol = SYS_ID_TK_SYMBOL_CK Then
                 TT = N
                 Exit For
             End If
@@ -243,8 +243,8 @@ Partial Module molThongKe
         ' Only rows with A_Symbol 2 are counted. Other symbols are skipped, and the count stops at
         ' the next row with A_Symbol 1 or at TK_Num.
         For N = CK_ID + 1 To TK_Num
-            If TK_List(N).A_Symbol = 2 Then D = D + 1
-            If TK_List(N).A_Symbol = 1 Then Exit For
+            If TK_List(N).A_Symbol = SYS_ID_TK_SYMBOL_TK Then D = D + 1
+            If TK_List(N).A_Symbol = SYS_ID_TK_SYMBOL_CK Then Exit For
         Next
         Return D
         ' 8/10/2007
@@ -259,7 +259,7 @@ Partial Module molThongKe
         Dim J As Integer
         For J = 1 To TK_Num
             ' Only rows with A_Symbol 1 start a unit.
-            If TK_List(J).A_Symbol = 1 Then Draw_TK_Unit(J, insPointNext)
+            If TK_List(J).A_Symbol = SYS_ID_TK_SYMBOL_CK Then Draw_TK_Unit(J, insPointNext)
         Next
         ' The column lines at x offsets 0, 15 and 189 run from the first unit down to
         ' insPointNext.Y. They span the units only as far as Draw_TK_Unit moves insPointNext.
