@@ -19,7 +19,7 @@ Module molDraw
     ''' Corners may come in either order; for example, (270, 32) and (3, 2) give the same rectangle
     ''' at x 3, y 2 with width 267 and height 30.
     ''' </summary>
-    Sub Add_Rectangule(ByVal bm As Bitmap, ByVal X1 As Decimal, ByVal Y1 As Decimal, ByVal X2 As Decimal, ByVal Y2 As Decimal, ByVal tPen As Pen)
+    Sub Add_Rectangle(ByVal bm As Bitmap, ByVal X1 As Decimal, ByVal Y1 As Decimal, ByVal X2 As Decimal, ByVal Y2 As Decimal, ByVal tPen As Pen)
         Dim MyGraphics As Graphics
         MyGraphics = Graphics.FromImage(bm)
         MyGraphics.DrawRectangle(tPen, Math.Min(X1, X2), Math.Min(Y1, Y2), Math.Abs(X1 - X2), Math.Abs(Y1 - Y2))
@@ -60,7 +60,7 @@ Module molDraw
     Sub Draw_CK_Ex(ByVal bm As Bitmap, ByVal CK_ID As Integer)
         Dim tY As Decimal
         tY = ID_To_Y(CK_ID)
-        Add_Rectangule(bm, 3, tY, 270, tY + SYS_Row_H, Pens.RosyBrown)
+        Add_Rectangle(bm, 3, tY, 270, tY + SYS_Row_H, Pens.RosyBrown)
         Add_Line(bm, 220, tY, 220, tY + SYS_Row_H, Pens.RosyBrown)
         Add_Text_B(bm, TK_List(CK_ID).B_Name.Trim, 5, tY + 5)
         Add_Text_B(bm, TK_List(CK_ID).E_SL.ToString.Trim, 225, tY + 5)
@@ -89,7 +89,7 @@ Module molDraw
         Dim TK_Rong As Decimal
         Dim TK_L As Decimal
         tY = ID_To_Y(TK_ID)
-        Add_Rectangule(bm, 3, tY, 270, tY + SYS_Row_H, Pens.RosyBrown)
+        Add_Rectangle(bm, 3, tY, 270, tY + SYS_Row_H, Pens.RosyBrown)
         Add_Line(bm, 40, tY, 40, tY + SYS_Row_H, Pens.RosyBrown)
         Add_Line(bm, 110, tY, 110, tY + SYS_Row_H, Pens.RosyBrown)
         Add_Line(bm, 150, tY, 150, tY + SYS_Row_H, Pens.RosyBrown)
@@ -359,7 +359,7 @@ Module molDraw
         If SYS_Current_ID < SYS_Top_ID Or SYS_Current_ID >= SYS_Top_ID + SYS_Row_Max Then Exit Sub
         tY = ID_To_Y(SYS_Current_ID)
         Dim Focus_Pen As New Pen(Color.Red, 3)
-        Add_Rectangule(bm, 3, tY, 270, tY + SYS_Row_H, Focus_Pen)
+        Add_Rectangle(bm, 3, tY, 270, tY + SYS_Row_H, Focus_Pen)
         Focus_Pen.Dispose()
     End Sub
     ''' <summary>
