@@ -349,7 +349,6 @@ Public Class frmMain
                 TK_List(i) = TK_List(i + 1)
             Next
             TK_Num = TK_Num - 1
-            SYS_Current_ID = SYS_Current_ID
             If SYS_Current_ID > TK_Num Then
                 SYS_Current_ID = TK_Num
             End If
