@@ -74,7 +74,7 @@ Module molDraw
     ''' </summary>
     Sub Draw_TK_Border_Ex(ByVal bm As Bitmap, ByVal TK_ID As Integer)
         Dim Hinh As Integer
-        Dim GocTK As Decimal
+        Dim DK As Decimal
         Dim tY As Decimal
         Dim L1 As Decimal
         Dim L2 As Decimal
@@ -83,10 +83,10 @@ Module molDraw
         Dim L5 As Decimal
         Dim L6 As Decimal
         Dim L7 As Decimal
-        Dim TK_HALF As Decimal
-        Dim TKRect As Decimal
-        Dim TKD As Decimal
-        Dim TK_Rong As Decimal
+        Dim M As Decimal
+        Dim R As Decimal
+        Dim D As Decimal
+        Dim H As Decimal
         Dim TK_L As Decimal
         tY = ID_To_Y(TK_ID)
         Add_Rectangle(bm, 3, tY, 270, tY + SYS_Row_H, Pens.RosyBrown)
@@ -98,7 +98,7 @@ Module molDraw
         Add_Text(bm, TK_List(TK_ID).D_Fi, 115, tY + 8)
         Add_Text(bm, TK_List(TK_ID).E_SL, 225, tY + 8)
 
-        GocTK = TK_List(TK_ID).D_Fi
+        DK = TK_List(TK_ID).D_Fi
         L1 = TK_List(TK_ID).F_L1
         L2 = TK_List(TK_ID).G_L2
         L3 = TK_List(TK_ID).H_L3
@@ -106,10 +106,10 @@ Module molDraw
         L5 = TK_List(TK_ID).J_L5
         L6 = TK_List(TK_ID).K_L6
         L7 = TK_List(TK_ID).L_L7
-        TK_HALF = TK_List(TK_ID).M_M
-        TKRect = TK_List(TK_ID).N_R
-        TKD = TK_List(TK_ID).P_D
-        TK_Rong = TK_List(TK_ID).Q_H
+        M = TK_List(TK_ID).M_M
+        R = TK_List(TK_ID).N_R
+        D = TK_List(TK_ID).P_D
+        H = TK_List(TK_ID).Q_H
 
 
         ' The cut length is summed from the segment lengths for each shape type. A type with no
@@ -120,17 +120,17 @@ Module molDraw
             Case 1
                 TK_L = L2
             Case 3
-                TK_L = L2 + 2 * TK_HALF
+                TK_L = L2 + 2 * M
             Case 5
                 TK_L = L1 + L2
             Case 8
                 TK_L = L1 + L2 + L3
             Case 13
-                TK_L = 2 * L1 + 2 * L2 + 2 * TK_HALF
+                TK_L = 2 * L1 + 2 * L2 + 2 * M
             Case 15
                 ' Math.PI makes this sum a Double, which becomes Decimal on assignment; for
                 ' example, P_D = 100 and M_M = 50 give about 414.16.
-                TK_L = Math.PI * TKD + 2 * TK_HALF
+                TK_L = Math.PI * D + 2 * M
             Case 16
                 TK_L = L1 + L2 + L3
             Case 17
@@ -146,17 +146,17 @@ Module molDraw
             Case 27
                 TK_L = 2 * L1 + 2 * L2 + L3
             Case 29
-                TK_L = 4 * L1 + 2 * TK_HALF
+                TK_L = 4 * L1 + 2 * M
             Case 37
                 TK_L = 2 * L1 + 2 * L2 + L3
             Case 38
                 TK_L = L1 + L2 + L3
             Case 40
-                TK_L = 2 * L1 + 2 * L2 + Math.PI * TKRect
+                TK_L = 2 * L1 + 2 * L2 + Math.PI * R
         End Select
         ' The raw sum is passed, together with the diameter, through Hieu_Chinh_Chieu_Dai, and
         ' only that result is shown.
-        TK_L = Hieu_Chinh_Chieu_Dai(TK_L, GocTK)
+        TK_L = Hieu_Chinh_Chieu_Dai(TK_L, DK)
         ' Math.Round on a Decimal rounds halves to the even number, so 414.5 shows as 414 and
         ' 415.5 shows as 416.
         Add_Text(bm, Math.Round(TK_L), 155, tY + 8)
