@@ -163,59 +163,59 @@ Partial Module molThongKe
     End Sub
 
     Public Function Get_TK_TL(ByVal TK_ID As Integer)
-        Dim C As Decimal = TK_List(TK_ID).D_Fi
-        Dim M As Decimal = TK_List(TK_ID).F_L1
-        Dim N As Decimal = TK_List(TK_ID).G_L2
-        Dim O As Decimal = TK_List(TK_ID).H_L3
-        Dim P As Decimal = TK_List(TK_ID).I_L4
-        Dim Q As Decimal = TK_List(TK_ID).J_L5
-        Dim S As Decimal = TK_List(TK_ID).K_L6
-        Dim W As Decimal = TK_List(TK_ID).L_L7
-        Dim AC As Decimal = TK_List(TK_ID).M_M
-        Dim AB As Decimal = TK_List(TK_ID).N_R
-        Dim V As Decimal = TK_List(TK_ID).P_D
-        Dim X As Decimal = TK_List(TK_ID).Q_H
-        Dim AD As Decimal
-        ' Types not listed return 0. For example, type 13 with M = 300, N = 200 and AC = 100 gives
+        Dim DK As Decimal = TK_List(TK_ID).D_Fi
+        Dim L1 As Decimal = TK_List(TK_ID).F_L1
+        Dim L2 As Decimal = TK_List(TK_ID).G_L2
+        Dim L3 As Decimal = TK_List(TK_ID).H_L3
+        Dim L4 As Decimal = TK_List(TK_ID).I_L4
+        Dim L5 As Decimal = TK_List(TK_ID).J_L5
+        Dim L6 As Decimal = TK_List(TK_ID).K_L6
+        Dim L7 As Decimal = TK_List(TK_ID).L_L7
+        Dim M As Decimal = TK_List(TK_ID).M_M
+        Dim R As Decimal = TK_List(TK_ID).N_R
+        Dim D As Decimal = TK_List(TK_ID).P_D
+        Dim H As Decimal = TK_List(TK_ID).Q_H
+        Dim L As Decimal
+        ' Types not listed return 0. For example, type 13 with L1 = 300, L2 = 200 and M = 100 gives
         ' 600 + 400 + 200 = 1200.
         Select Case TK_List(TK_ID).C_Type
             Case 1
-                AD = N
+                L = L2
             Case 3
-                AD = N + 2 * AC
+                L = L2 + 2 * M
             Case 5
-                AD = M + N
+                L = L1 + L2
             Case 8
-                AD = M + N + O
+                L = L1 + L2 + L3
             Case 13
-                AD = 2 * M + 2 * N + 2 * AC
+                L = 2 * L1 + 2 * L2 + 2 * M
             Case 15
-                AD = CDec(3.141592653589793 * V + 2 * AC)
+                L = Math.PI * D + 2 * M
             Case 16
-                AD = M + N + O
+                L = L1 + L2 + L3
             Case 17
-                AD = M + N
+                L = L1 + L2
             Case 20
-                AD = M + N + O
+                L = L1 + L2 + L3
             Case 21
-                AD = M + N + 2 * O + P + Q
+                L = L1 + L2 + 2 * L3 + L4 + L5
             Case 23
-                AD = M + N + O + P
+                L = L1 + L2 + L3 + L4
             Case 24
-                AD = M + N + O + P
+                L = L1 + L2 + L3 + L4
             Case 27
-                AD = 2 * M + 2 * N + O
+                L = 2 * L1 + 2 * L2 + L3
             Case 29
-                AD = 4 * M + 2 * AC
+                L = 4 * L1 + 2 * M
             Case 37
-                AD = 2 * M + 2 * N + O
+                L = 2 * L1 + 2 * L2 + L3
             Case 38
-                AD = M + N + O
+                L = L1 + L2 + L3
             Case 40
-                AD = CDec(2 * M + 2 * N + 3.141592653589793 * AB)
+                L = 2 * L1 + 2 * L2 + Math.PI * R
             Case Else
         End Select
-        Return AD
+        Return L
     End Function
 
     Public Function GET_TK_SLCK(ByVal TK_ID As Integer)
