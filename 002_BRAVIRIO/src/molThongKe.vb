@@ -212,7 +212,7 @@ Partial Module molThongKe
             acDBText.SetDatabaseDefaults()
             acDBText.Position = New Point3d(0, 0, 0)
             ' π/2 makes the text run vertically.
-            acDBText.Rotation = 1.5707963267948966
+            acDBText.Rotation = Math.PI / 2
             acDBText.Height = 2.5
             acDBText.TextString = CK_Name
             ' With a non-left mode the text is placed by AlignmentPoint, not Position. That is why
@@ -229,7 +229,7 @@ Partial Module molThongKe
             acDBText = New DBText()
             acDBText.SetDatabaseDefaults()
             acDBText.Position = New Point3d(0, 0, 0)
-            acDBText.Rotation = 1.5707963267948966
+            acDBText.Rotation = Math.PI / 2
             acDBText.Height = 2.5
             ' Str puts a leading space before positive numbers, and Trim removes it.
             acDBText.TextString = "(sl: " + Str(CK_Num).Trim() + ")"
