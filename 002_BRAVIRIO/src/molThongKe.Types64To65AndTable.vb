@@ -6,40 +6,40 @@ Imports Autodesk.AutoCAD.Geometry
 
 Partial Module molThongKe
     Public Sub Add_TK_Type64_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L1, ByVal L2, ByVal L3, ByVal L4, ByVal DK, ByVal SL1, ByVal CK_Num)
-        Dim MODUN As Integer
+        Dim DAI As Integer
         ' 26/12/2007
-        Dim SL1CK As Decimal
+        Dim DT As Decimal
         ' 26/12/2007
-        Dim DAI As Decimal
-        Dim SL1M
+        Dim TL As Decimal
+        Dim SLA
         ' The per-member count times the number of members gives the total count, e.g. 5 × 4 = 20.
-        SL1M = SL1 * CK_Num
+        SLA = SL1 * CK_Num
         ' Assigning to an Integer rounds half to even, so a leg sum of 2.5 is stored as 2.
-        MODUN = L1 + L2 + L3 + L4
-        MODUN = Hieu_Chinh_Chieu_Dai(MODUN, CDec(DK))
+        DAI = L1 + L2 + L3 + L4
+        DAI = Hieu_Chinh_Chieu_Dai(DAI, DK)
         ' For example, a length of 2500 with 20 bars gives 2500 × 20 / 1000 = 50.
-        SL1CK = MODUN * SL1M / 1000
+        DT = DAI * SLA / 1000
         ' d² × 0.006165376 is the mass per metre of a steel bar of diameter d mm at 7850 kg/m³.
         ' For d = 10 and 50 m this gives 100 × 0.006165376 × 50 ≈ 30.83.
-        DAI = DK ^ 2 * 0.006165376 * SL1CK
-        Add_TK_Ex(X, Y, 64, SH, L1, L2, L3, L4, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, DK, MODUN, SL1, SL1M, SL1CK, DAI)
+        TL = DK ^ 2 * 0.006165376 * DT
+        Add_TK_Ex(X, Y, 64, SH, L1, L2, L3, L4, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, DK, DAI, SL1, SLA, DT, TL)
     End Sub
 
     Public Sub Add_TK_Type65_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L1, ByVal L2, ByVal L3, ByVal L4, ByVal M, ByVal DK, ByVal SL1, ByVal CK_Num)
-        Dim MODUN As Integer
+        Dim DAI As Integer
         ' 26/12/2007
-        Dim SL1CK As Decimal
+        Dim DT As Decimal
         ' 26/12/2007
-        Dim DAI As Decimal
-        Dim SL1M
-        SL1M = SL1 * CK_Num
+        Dim TL As Decimal
+        Dim SLA
+        SLA = SL1 * CK_Num
         ' Type 65 also adds M to the four legs.
-        MODUN = L1 + L2 + L3 + L4 + M
-        MODUN = Hieu_Chinh_Chieu_Dai(MODUN, CDec(DK))
-        SL1CK = MODUN * SL1M / 1000
-        DAI = DK ^ 2 * 0.006165376 * SL1CK
+        DAI = L1 + L2 + L3 + L4 + M
+        DAI = Hieu_Chinh_Chieu_Dai(DAI, DK)
+        DT = DAI * SLA / 1000
+        TL = DK ^ 2 * 0.006165376 * DT
         ' 27/12/2007
-        Add_TK_Ex(X, Y, 65, SH, L1, L2, L3, L4, Nothing, Nothing, Nothing, M, Nothing, Nothing, Nothing, DK, MODUN, SL1, SL1M, SL1CK, DAI)
+        Add_TK_Ex(X, Y, 65, SH, L1, L2, L3, L4, Nothing, Nothing, Nothing, M, Nothing, Nothing, Nothing, DK, DAI, SL1, SLA, DT, TL)
     End Sub
 
     ''' <summary>
