@@ -309,22 +309,22 @@ Partial Module molThongKe
     End Sub
 
     Public Sub Add_TK_Type1_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L2, ByVal DK, ByVal SL1, ByVal CK_Num)
-        Dim SLs, M As Integer
+        Dim SLs, L_Total As Integer
         Dim L_All, Mass_All As Decimal
 
         SLs = SL1 * CK_Num
-        M = L2
-        ' M is Integer, so L2 and the lengthened result are rounded to whole units here. For L2
-        ' 12000 and DK 12: 12000 + 480 = 12480.
-        M = Hieu_Chinh_Chieu_Dai(M, DK)
+        L_Total = L2
+        ' L_Total is Integer, so L2 and the lengthened result are rounded to whole units here. For
+        ' L2 12000 and DK 12: 12000 + 480 = 12480.
+        L_Total = Hieu_Chinh_Chieu_Dai(L_Total, DK)
         ' Divides by 1000 to give metres from millimetre lengths. For 12 bars of 12480 this gives
         ' 149.76.
-        L_All = M * SLs / 1000
+        L_All = L_Total * SLs / 1000
         ' Uses the same factor as Fi_To_Mass, so keep the two in step.
         Mass_All = DK ^ 2 * 0.006165376 * L_All
 
         Add_TK_Ex(X, Y, 1, SH, Nothing, L2, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, DK, _
-                  M, SL1, SLs, L_All, Mass_All)
+                  L_Total, SL1, SLs, L_All, Mass_All)
     End Sub
 
     Public Sub Add_TK_Type2_Ex(ByVal X, ByVal Y, ByVal SH, ByVal L2, ByVal M, ByVal DK, ByVal SL1, ByVal CK_Num)
