@@ -55,8 +55,8 @@ Public Class myCommand
 
         Dim Tam1 As Integer
         Dim Tam2 As Decimal
-        Dim Count, Count_DK, I, J As Integer
-        Dim Do_Dai, Pr, Pr1, Dong As Decimal
+        Dim Count, DK, I, J As Integer
+        Dim TL, Pr, Pr1, Dong As Decimal
 
         Count = 0 : Dong = 0
         SYS_GET_OUT = False
@@ -86,8 +86,8 @@ Public Class myCommand
                     Dim Text_Value, Text_Tag As String
                     Dim Text_Entity As AttributeReference
                     ' Reset for each block, so a block without a DK or TL attribute adds as
-                    ' diameter 0 or length 0 instead of taking the previous block's values.
-                    Count_DK = 0 : Do_Dai = 0
+                    ' diameter 0 or weight 0 instead of taking the previous block's values.
+                    DK = 0 : TL = 0
                     For Each ent In col
                         Text_Entity = trans.GetObject(ent, OpenMode.ForRead)
                         Text_Tag = Text_Entity.Tag
@@ -99,18 +99,18 @@ Public Class myCommand
                         If Text_Tag = "DK" Then
                             ' Val reads the leading number of the text and gives 0 when there is
                             ' none.
-                            Count_DK = Val(Text_Value)
+                            DK = Val(Text_Value)
                         End If
                         If Text_Tag = "TL" Then
-                            Do_Dai = Val(Text_Value)
+                            TL = Val(Text_Value)
                         End If
                     Next
                     Dim Check_Value As Boolean = False
                     ' Search only the diameters collected so far. The arrays are used from index
                     ' 1, so slot 0 stays unused.
                     For I = 1 To Count
-                        If Count_DK = x(I) Then
-                            y(I) += Do_Dai
+                        If DK = x(I) Then
+                            y(I) += TL
                             Check_Value = True
                             Exit For
                         End If
@@ -118,8 +118,8 @@ Public Class myCommand
                     If Check_Value = False Then
                         Count += 1
                         If Count > UBound(x) Then ReDim Preserve x(Count), y(Count)
-                        x(Count) = Count_DK
-                        y(Count) = Do_Dai
+                        x(Count) = DK
+                        y(Count) = TL
                     End If
                 Next
                 
