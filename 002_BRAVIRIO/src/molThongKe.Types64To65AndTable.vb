@@ -219,7 +219,7 @@ Partial Module molThongKe
     End Function
 
     Public Function GET_TK_SLCK(ByVal TK_ID As Integer)
-        Dim TT
+        Dim CK_ID
         Dim N As Integer
 
         ' The search walks back from TK_ID to the nearest row with A_Symbol 1. Row 0 is never
@@ -227,13 +227,13 @@ Partial Module molThongKe
         For N = TK_ID To 1 Step -1
             ' Xac dinh Cau ket
             If TK_List(N).A_Symbol = SYS_ID_TK_SYMBOL_CK Then
-                TT = N
+                CK_ID = N
                 Exit For
             End If
         Next
 
-        ' If no such row exists, TT stays Nothing and converts to index 0.
-        Return TK_List(TT).E_SL
+        ' If no such row exists, CK_ID stays Nothing and converts to index 0.
+        Return TK_List(CK_ID).E_SL
     End Function
 
     Public Function GET_CK_SLTK(ByVal CK_ID) As Integer
