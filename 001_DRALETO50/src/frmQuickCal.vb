@@ -12,7 +12,7 @@ Public Class frmQuickCal
             Exit Sub
         End If
         ' Halves round to even: 2.5 gives 2, and 5000 / 150 gives 33.
-        frmMain.txtSL.Text = CStr(Math.Round((SoBiChia / SoChia)))
+        frmMain.txtSL.Text = Math.Round(SoBiChia / SoChia)
         Me.Close()
     End Sub
 End Class
